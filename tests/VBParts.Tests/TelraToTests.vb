@@ -1,0 +1,46 @@
+Imports System.IO
+Imports TelraTo
+Imports Excel = Microsoft.Office.Interop.Excel
+
+Public Class TelraToTests
+
+    Private Shared Function Sheet() As Object
+        Return Microsoft.Office.Interop.GetObject(, "Excel.Application").ActiveWorkbook.Worksheets(1)
+    End Function
+
+    <Fact>
+    Public Sub StartEnablesOnlyTheRunFrame()
+        Using form As New frmExcel
+            Assert.Empty(Answering(AddressOf form.Show))
+            Assert.True(form.FrameStart.Enabled)
+            Assert.False(form.FrameClose.Enabled)
+            Assert.False(form.FramePrint.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RunFillsAndFormatsTheAddedWorkbook()
+        Using form As New frmExcel
+            form.Show()
+            form.CmdRunExcelApplication.PerformClick()
+            Assert.True(form.FrameClose.Enabled)
+            Assert.True(form.FramePrint.Enabled)
+            Assert.Equal("Book", Microsoft.Office.Interop.GetObject(, "Excel.Application").ActiveWorkbook.Name.Substring(0, 4))
+            Dim ws As Object = Sheet()
+            Assert.Equal(Excel.Constants.xlNone, ws.Range("E10").Borders(Excel.XlBordersIndex.xlDiagonalUp).LineStyle)
+            Assert.Equal(Excel.XlHAlign.xlHAlignCenter, ws.Range("C3").HorizontalAlignment)
+            Assert.Equal("xlsbook1.Worksheets(1).Range('A2').Value", ws.Range("A2").Value)
+            Assert.Equal("xlsbook1.Worksheets(1).Cells(3, 3).Value", ws.Cells(3, 2).Value)
+            Assert.Equal(Excel.XlLineStyle.xlContinuous, ws.Range("B4").Borders(Excel.XlBordersIndex.xlEdgeBottom).LineStyle)
+            For Each cell As String In {"A5", "C5", "E5"}
+                Assert.Equal("Cells", ws.Range(cell).Value)
+            Next
+            Assert.Equal(Excel.XlHAlign.xlHAlignLeft, ws.Cells(10, 10).HorizontalAlignment)
+            Assert.Equal(Excel.XlVAlign.xlVAlignBottom, ws.Cells(11, 11).VerticalAlignment)
+            Assert.True(ws.Range("E12").MergeCells)
+            Assert.Equal(".Merge", ws.Range("A6").Value)
+            Assert.Equal(3, ws.Range("D9").Interior.ColorIndex)
+        End Using
+    End Sub
+
+End Class
