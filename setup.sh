@@ -4,4 +4,4 @@
 set -e
 export DEBIAN_FRONTEND=noninteractive
 apt-get update -qq
-apt-get install -y -qq mono-complete xvfb xauth gcc libx11-dev sqlite3 cups printer-driver-cups-pdf >/dev/null
+apt-get install -y -qq mono-complete xvfb xauth openbox gcc libx11-dev sqlite3 cups printer-driver-cups-pdf >/dev/null

@@ -18,6 +18,7 @@ Namespace VBto
         Private mFollowing As New Queue(Of DataTable)
         Private mBinding As BindingSource
         Private mMaxRecords As Integer
+        Private mKeepsEnds As Boolean
 
         Public Sub New()
         End Sub
@@ -61,6 +62,17 @@ Namespace VBto
             End Get
         End Property
 
+        ' Set for a Data control's recordset: moving past the last or first record keeps that
+        ' record current, as the control's end actions do.
+        Friend Property KeepsEnds() As Boolean
+            Get
+                Return mKeepsEnds
+            End Get
+            Set(ByVal value As Boolean)
+                mKeepsEnds = value
+            End Set
+        End Property
+
         Public Sub Open(ByVal sql As String, ByVal connection As VBtoConnection)
             mConnection = connection
             Open(sql)
@@ -86,6 +98,28 @@ Namespace VBto
             mAdapter.Fill(results)
             mFollowing = New Queue(Of DataTable)(results.Tables.Cast(Of DataTable)().Skip(1))
             Load(If(results.Tables.Count > 0, results.Tables(0), New DataTable))
+            If mTable.Columns.Count > 0 Then TakeDefaults(command)
+        End Sub
+
+        ' New records start with the defaults of the table's columns, as the database gives them.
+        Private Sub TakeDefaults(ByVal command As SqliteCommand)
+            Dim source As String
+            Using reader As SqliteDataReader = command.ExecuteReader(CommandBehavior.SchemaOnly Or CommandBehavior.KeyInfo)
+                source = Convert.ToString(reader.GetSchemaTable().Rows(0)("BaseTableName"))
+            End Using
+            If source = "" Then Exit Sub
+            Using columns As SqliteCommand = mConnection.CreateCommand("pragma table_info(""" & source & """)")
+                Using reader As SqliteDataReader = columns.ExecuteReader()
+                    Do While reader.Read()
+                        Dim name As String = CStr(reader("name"))
+                        If mTable.Columns.Contains(name) AndAlso Not IsDBNull(reader("dflt_value")) Then
+                            Using value As SqliteCommand = mConnection.CreateCommand("select " & CStr(reader("dflt_value")))
+                                mTable.Columns(name).DefaultValue = Convert.ChangeType(value.ExecuteScalar(), mTable.Columns(name).DataType)
+                            End Using
+                        End If
+                    Loop
+                End Using
+            End Using
         End Sub
 
         Private Sub Load(ByVal table As DataTable)
@@ -258,6 +292,7 @@ Namespace VBto
         End Sub
 
         Private Sub MoveTo(ByVal position As Integer)
+            If mKeepsEnds Then position = Math.Max(0, Math.Min(mView.Count - 1, position))
             mPosition = position
             Follow()
         End Sub

@@ -7,10 +7,10 @@ CREATE TABLE TableItems (
 CREATE TABLE TableValues (
     TableId INTEGER PRIMARY KEY AUTOINCREMENT,
     Value1 TEXT,
-    Value2 INTEGER,
+    Value2 INTEGER DEFAULT 0,
     Value3 DATETIME,
     Value5 TEXT,
-    Value4 BOOLEAN,
+    Value4 BOOLEAN NOT NULL DEFAULT 0,
     ItemId TEXT,
     ItemValue TEXT
 );
