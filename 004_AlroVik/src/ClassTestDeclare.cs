@@ -1,3 +1,4 @@
+using BrideLorConverter = VBtoConverter;
 using System;
 using System.Runtime.InteropServices;
 using Microsoft.VisualBasic;

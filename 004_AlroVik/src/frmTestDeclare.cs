@@ -1,3 +1,4 @@
+using BrideLorConverter = VBtoConverter;
 using System.Resources;
 using Microsoft.VisualBasic.CompilerServices;
 using Microsoft.VisualBasic;

@@ -1,3 +1,4 @@
+using BrideLorConverter = VBtoConverter;
 namespace AlroVik
 {
 	using System;

@@ -4,7 +4,7 @@ using System.Drawing.Drawing2D;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 
-internal static class Module1 {
+internal static class VBtoConverter {
     /// <summary>
     /// Relationship codes for AddTreeNode: where the new node goes relative to the anchor node.
     /// </summary>
@@ -35,11 +35,11 @@ internal static class Module1 {
     /// <summary>
     /// The memory comes from the global heap and is released only by Marshal.FreeHGlobal.
     /// </summary>
-    internal static IntPtr StringToAnsi(string buffer) {
+    internal static IntPtr GetByteFromString(string buffer) {
         return Marshal.StringToHGlobalAnsi(buffer);
     }
 
-    internal static void AnsiToString(ref string buffer, IntPtr pointer) {
+    internal static void GetStringFromByte(ref string buffer, IntPtr pointer) {
         buffer = Marshal.PtrToStringAnsi(pointer);
         IDisposable disposable = (object)pointer as IDisposable;
         if (disposable != null) {
@@ -47,15 +47,15 @@ internal static class Module1 {
         }
     }
 
-    internal static bool ToBoolean(int value) {
+    internal static bool CBool(int value) {
         return value != 0;
     }
 
-    internal static bool ToBoolean(double value) {
+    internal static bool CBool(double value) {
         return value != 0d;
     }
 
-    internal static bool ToBoolean(string text) {
+    internal static bool CBool(string text) {
         if (string.IsNullOrEmpty(text)) {
             return false;
         }
@@ -70,7 +70,7 @@ internal static class Module1 {
         return (int)Convert.ToDouble(text) != 0;
     }
 
-    internal static string BooleanToString(bool value) {
+    internal static string ConversionStr(bool value) {
         return " " + Microsoft.VisualBasic.Conversion.Str((object)value);
     }
 
@@ -419,5 +419,58 @@ internal static class Module1 {
             }
         }
         return result;
+    }
+    /// <summary>
+    /// The VB6 Printer object: its pages go to the default printer when EndDoc is called.
+    /// </summary>
+    internal static readonly Printer Printer = new Printer();
+
+    /// <summary>
+    /// Rounds to the nearest whole number, as CInt does: 41.6 gives 42, -41.1 gives -41 and "31"
+    /// gives 31.
+    /// </summary>
+    internal static int Round(double value) {
+        return (int)Math.Round(value);
+    }
+
+    internal static int Round(string text) {
+        return Round(Convert.ToDouble(text));
+    }
+
+    /// <summary>
+    /// Rounds down, as VB's Int: 2.7 gives 2 and -2.7 gives -3.
+    /// </summary>
+    internal static int Int(double value) {
+        return (int)Math.Floor(value);
+    }
+
+    /// <summary>
+    /// Formats a number with a Format pattern such as "#000" or "#0.0": 12 gives "012" and 12.34
+    /// with "#000.000" gives "012.340".
+    /// </summary>
+    internal static string vbFormat(double number, string format) {
+        return number.ToString(format);
+    }
+
+    internal static Font SetFontName(Font font, string name) {
+        return new Font(name, font.Size, font.Style, font.Unit);
+    }
+
+    internal static Font SetFontSize(Font font, float size) {
+        return new Font(font.FontFamily, size, font.Style, font.Unit);
+    }
+
+    /// <summary>
+    /// Sets or clears one style of the font, keeping the others.
+    /// </summary>
+    internal static Font SetFontStyle(Font font, FontStyle style, bool value) {
+        return new Font(font, value ? font.Style | style : font.Style & ~style);
+    }
+
+    /// <summary>
+    /// The device context of a Graphics of the control, for the gdi32 drawing functions.
+    /// </summary>
+    internal static IntPtr GetHDC(Control target) {
+        return target.CreateGraphics().GetHdc();
     }
 }
