@@ -453,11 +453,11 @@ internal static class VBtoConverter {
     }
 
     internal static Font SetFontName(Font font, string name) {
-        return new Font(name, font.Size, font.Style, font.Unit);
+        return new Font(name, font.Size, font.Style, font.Unit, font.GdiCharSet);
     }
 
     internal static Font SetFontSize(Font font, float size) {
-        return new Font(font.FontFamily, size, font.Style, font.Unit);
+        return new Font(font.FontFamily, size, font.Style, font.Unit, font.GdiCharSet);
     }
 
     /// <summary>
@@ -467,10 +467,24 @@ internal static class VBtoConverter {
         return new Font(font, value ? font.Style | style : font.Style & ~style);
     }
 
+    private static readonly System.Collections.Generic.Dictionary<Control, IntPtr> deviceContexts = new System.Collections.Generic.Dictionary<Control, IntPtr>();
+
     /// <summary>
-    /// The device context of a Graphics of the control, for the gdi32 drawing functions.
+    /// The device context of a Graphics of the control, for the gdi32 drawing functions. Each
+    /// control keeps one until it is disposed, when it is released.
     /// </summary>
     internal static IntPtr GetHDC(Control target) {
-        return target.CreateGraphics().GetHdc();
+        IntPtr hdc;
+        if (!deviceContexts.TryGetValue(target, out hdc)) {
+            Graphics graphics = target.CreateGraphics();
+            hdc = graphics.GetHdc();
+            deviceContexts[target] = hdc;
+            target.Disposed += (sender, e) => {
+                deviceContexts.Remove(target);
+                graphics.ReleaseHdc(hdc);
+                graphics.Dispose();
+            };
+        }
+        return hdc;
     }
 }

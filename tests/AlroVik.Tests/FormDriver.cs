@@ -52,6 +52,14 @@ namespace AlroVik.Tests
 		}
 
 		/// <summary>
+		/// Clicks a control, as the mouse does: a check box toggles, then its Click handlers run.
+		/// </summary>
+		public static void Click(Control control)
+		{
+			typeof(Control).GetMethod("OnClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(control, new object[] { EventArgs.Empty });
+		}
+
+		/// <summary>
 		/// Clicks the main window's button for a test form and returns the form it shows.
 		/// </summary>
 		public static T Open<T>(frmMain main) where T : Form
