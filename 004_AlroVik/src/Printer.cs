@@ -6,7 +6,8 @@ using System.Drawing.Printing;
 
 /// <summary>
 /// The VB6 Printer object. Positions and sizes are in twips (1440 an inch, 20 a point); what is
-/// drawn is kept page by page, and EndDoc sends the pages as one document to the default printer.
+/// drawn is kept page by page, in points, and EndDoc sends the pages as one document to the default
+/// printer.
 /// DrawStyle, DrawWidth, FillColor and FillStyle work as in the drawing helpers of VBtoConverter:
 /// DrawWidth counts pixels of 15 twips.
 /// </summary>
@@ -36,7 +37,7 @@ internal class Printer {
     }
 
     /// <summary>
-    /// Keeps a drawing of the current page; it runs on the printer's Graphics, measured in twips.
+    /// Keeps a drawing of the current page; it runs on the printer's Graphics, measured in points.
     /// </summary>
     private void Draw(Action<Graphics> drawing) {
         pages[pages.Count - 1].Add(drawing);
@@ -49,7 +50,7 @@ internal class Printer {
         if (DrawStyle == 5) {
             return null;
         }
-        Pen pen = new Pen(color, DrawWidth * TwipsPerPixel);
+        Pen pen = new Pen(color, DrawWidth * TwipsPerPixel / TwipsPerPoint);
         pen.DashStyle = (DashStyle)DrawStyle;
         return pen;
     }
@@ -72,9 +73,8 @@ internal class Printer {
     /// </summary>
     internal void Print(string text) {
         Font font = CurrentFont();
-        float x = CurrentX;
-        float y = CurrentY;
-        Draw(g => g.DrawString(text, font, Brushes.Black, x, y));
+        PointF at = new PointF(CurrentX / TwipsPerPoint, CurrentY / TwipsPerPoint);
+        Draw(g => g.DrawString(text, font, Brushes.Black, at));
         CurrentX = 0;
         CurrentY += font.FontFamily.GetLineSpacing(font.Style) * font.SizeInPoints / font.FontFamily.GetEmHeight(font.Style) * TwipsPerPoint;
     }
@@ -82,7 +82,7 @@ internal class Printer {
     internal void Line(float x1, float y1, float x2, float y2, Color color) {
         Pen pen = CurrentPen(color);
         if (pen != null) {
-            Draw(g => g.DrawLine(pen, x1, y1, x2, y2));
+            Draw(g => g.DrawLine(pen, x1 / TwipsPerPoint, y1 / TwipsPerPoint, x2 / TwipsPerPoint, y2 / TwipsPerPoint));
         }
         CurrentX = x2;
         CurrentY = y2;
@@ -99,7 +99,7 @@ internal class Printer {
     internal void Rectangle(float x1, float y1, float x2, float y2, Color color) {
         Brush brush = CurrentBrush();
         Pen pen = CurrentPen(color);
-        RectangleF box = RectangleF.FromLTRB(Math.Min(x1, x2), Math.Min(y1, y2), Math.Max(x1, x2), Math.Max(y1, y2));
+        RectangleF box = RectangleF.FromLTRB(Math.Min(x1, x2) / TwipsPerPoint, Math.Min(y1, y2) / TwipsPerPoint, Math.Max(x1, x2) / TwipsPerPoint, Math.Max(y1, y2) / TwipsPerPoint);
         if (brush != null) {
             Draw(g => g.FillRectangle(brush, box));
         }
@@ -113,12 +113,12 @@ internal class Printer {
     internal void Circle(float x, float y, double radius, Color color) {
         Brush brush = CurrentBrush();
         Pen pen = CurrentPen(color);
-        float r = (float)radius;
+        RectangleF box = Square(x, y, radius);
         if (brush != null) {
-            Draw(g => g.FillEllipse(brush, x - r, y - r, 2 * r, 2 * r));
+            Draw(g => g.FillEllipse(brush, box));
         }
         if (pen != null) {
-            Draw(g => g.DrawEllipse(pen, x - r, y - r, 2 * r, 2 * r));
+            Draw(g => g.DrawEllipse(pen, box));
         }
     }
 
@@ -128,18 +128,26 @@ internal class Printer {
     /// </summary>
     internal void Arc(float x, float y, double radius, double startRadians, double endRadians, Color color) {
         Pen pen = CurrentPen(color);
-        float r = (float)radius;
+        RectangleF box = Square(x, y, radius);
         float start = (float)(startRadians / Math.PI * 180d);
         float sweep = (float)(endRadians / Math.PI * 180d) - start;
-        if (pen != null && r > 0) {
-            Draw(g => g.DrawArc(pen, x - r, y - r, 2 * r, 2 * r, -start, -sweep));
+        if (pen != null && radius > 0) {
+            Draw(g => g.DrawArc(pen, box, -start, -sweep));
         }
     }
 
     internal void PSet(float x, float y, Color color) {
-        Draw(g => g.FillRectangle(new SolidBrush(color), x, y, TwipsPerPixel, TwipsPerPixel));
+        Draw(g => g.FillRectangle(new SolidBrush(color), x / TwipsPerPoint, y / TwipsPerPoint, TwipsPerPixel / TwipsPerPoint, TwipsPerPixel / TwipsPerPoint));
         CurrentX = x;
         CurrentY = y;
+    }
+
+    /// <summary>
+    /// The square around a circle, in points.
+    /// </summary>
+    private static RectangleF Square(float x, float y, double radius) {
+        float r = (float)radius;
+        return new RectangleF((x - r) / TwipsPerPoint, (y - r) / TwipsPerPoint, 2 * r / TwipsPerPoint, 2 * r / TwipsPerPoint);
     }
 
     internal void NewPage() {
@@ -159,7 +167,6 @@ internal class Printer {
             document.PrintController = new StandardPrintController();
             document.PrintPage += (sender, e) => {
                 e.Graphics.PageUnit = GraphicsUnit.Point;
-                e.Graphics.PageScale = 1f / TwipsPerPoint;
                 foreach (Action<Graphics> drawing in printing[next]) {
                     drawing(e.Graphics);
                 }
