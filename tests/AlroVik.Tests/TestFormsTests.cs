@@ -114,5 +114,176 @@ namespace AlroVik.Tests
 			var failure = Assert.Throws<TargetInvocationException>(() => setXYZ.Invoke(form, new object[] { null, EventArgs.Empty }));
 			Assert.IsType<FormatException>(failure.InnerException);
 		}
+
+		[Fact]
+		public void FormPropertiesGetAndSetCaptionPlaceAndState()
+		{
+			frmTestFormProperty form = FormDriver.Open<frmTestFormProperty>(main);
+			FormDriver.Pump(300);
+			Assert.Equal(Microsoft.VisualBasic.Conversion.Str(form.Width), form.TextW.Text);
+			Assert.Equal(Microsoft.VisualBasic.Conversion.Str(form.Height), form.TextH.Text);
+
+			form.TextNewCaption.Text = "Caption 2";
+			form.CmdSetCaption.PerformClick();
+			Assert.Equal("Caption 2", form.Text);
+			Assert.Equal(string.Join("\r\n", Enumerable.Repeat("Caption 2", 5)), FormDriver.Answering(form.CmdGetCaption.PerformClick).Single());
+
+			form.TextW.Text = "500";
+			form.TextH.Text = "420";
+			form.CmdSetLTWH.PerformClick();
+			FormDriver.Pump(300);
+			Assert.Equal(new Size(500, 420), form.Size);
+			form.CmdGetLTWH.PerformClick();
+			Assert.Equal(new[] { " 500", " 420", Microsoft.VisualBasic.Conversion.Str(form.Left) }, new[] { form.TextW.Text, form.TextH.Text, form.TextL.Text });
+
+			form.CmdSetWindowState.PerformClick();
+			Assert.Equal(FormWindowState.Normal, form.WindowState);
+
+			Point start = form.CmdMoveMe.Location;
+			for (int click = 1; click <= 8; click++)
+			{
+				form.CmdMoveMe.PerformClick();
+				if (click == 7)
+					Assert.Equal(start.Y, form.CmdMoveMe.Top);
+			}
+			Assert.Equal(start.X, form.CmdMoveMe.Left);
+
+			Assert.Equal("All Ok", FormDriver.Answering(form.dpCommand.PerformClick).Single());
+		}
+
+		[Fact]
+		public void ListAndComboAddInsertRemoveSetGetSelectClearAndInfo()
+		{
+			frmTestListBox form = FormDriver.Open<frmTestListBox>(main);
+			var lists = new[]
+			{
+				Tuple.Create((ListControl)form.LB, (System.Collections.IList)form.LB.Items, new[] { form.CmdAddToLB, form.CmdInsertToLB, form.CmdRemoveFromLB, form.CmdSetStringLB, form.CmdGetStringFromLB, form.CmdSetListIndexLB, form.CmdGetInfoLB, form.CmdClearLB }),
+				Tuple.Create((ListControl)form.CB, (System.Collections.IList)form.CB.Items, new[] { form.CmdAddToCB, form.CmdInsertToCB, form.CmdRemoveFromCB, form.CmdSetStringCB, form.CmdGetStringFromCB, form.CmdSetListIndexCB, form.CmdGetInfoCB, form.CmdClearCB })
+			};
+			Assert.Equal(2, form.UpDownIndex.Value);
+			foreach (var list in lists)
+			{
+				Button[] buttons = list.Item3;
+				int count = list.Item2.Count;
+				form.TextAdd.Text = "Added";
+				buttons[0].PerformClick();
+				Assert.Equal("Added", list.Item2[count]);
+				form.TextAdd.Text = "Inserted";
+				buttons[1].PerformClick();
+				Assert.Equal("Inserted", list.Item2[2]);
+				buttons[2].PerformClick();
+				Assert.NotEqual("Inserted", list.Item2[2]);
+				form.TextAdd.Text = "Set";
+				buttons[3].PerformClick();
+				Assert.Equal(new[] { "Set" }, FormDriver.Answering(buttons[4].PerformClick));
+				buttons[5].PerformClick();
+				Assert.Equal(2, list.Item1.SelectedIndex);
+				Assert.Equal("ListCount: " + Microsoft.VisualBasic.Conversion.Str(count + 1) + "\r\nListIndex: 2", FormDriver.Answering(buttons[6].PerformClick).Single());
+				buttons[7].PerformClick();
+				Assert.Equal(0, list.Item2.Count);
+				Assert.Throws<ArgumentOutOfRangeException>(() => buttons[2].PerformClick());
+			}
+		}
+
+		[Fact]
+		public void SelectCaseTestsGiveTheirCases()
+		{
+			frmTestSelect form = FormDriver.Open<frmTestSelect>(main);
+			string list = "Is = 100, 200 To 205, 227, 300 To 305, Is > 400";
+			var expected = new[]
+			{
+				new[] { "0", "7 or 77", "33", "Else", "7 or 77" },
+				new[] { "0", "Else", "qq", "Else" },
+				new[] { "0", "Else", "7 or 77", "21, 23, 33 To 53", "21, 23, 33 To 53", "21, 23, 33 To 53", "7 or 77" },
+				new[] { "Is < 0", "Is = 0", list, "Is > 3000", list, list, list, "Else", list }
+			};
+			for (int test = 0; test < 4; test++)
+			{
+				form.ComboTestNumber.SelectedIndex = test;
+				for (int sample = 0; sample < form.ComboSelect.Items.Count; sample++)
+				{
+					form.ComboSelect.SelectedIndex = sample;
+					Assert.Equal("Selected \"" + expected[test][sample] + "\"", form.LabelMess.Text);
+				}
+			}
+			form.ComboSelect.Text = "abc";
+			Assert.Equal("Please, input only numbers", form.LabelMess.Text);
+		}
+
+		[Fact]
+		public void StringActionsWorkOnTheSourceText()
+		{
+			frmTestString form = FormDriver.Open<frmTestString>(main);
+			string source = "  Text Any Text 1234567890 !  ";
+			var expected = new System.Collections.Generic.Dictionary<string, string>
+			{
+				{ "Copy", source }, { "UCase", source.ToUpper() }, { "LCase", source.ToLower() }, { "StrReverse", "  ! 0987654321 txeT ynA txeT  " },
+				{ "Trim", source.Trim() }, { "LTrim", source.TrimStart() }, { "RTrim", source.TrimEnd() }, { "Mid", "ny Tex" }, { "Left", "  Text" },
+				{ "Right", "90 !  " }, { "InStr", "pos = 14" }, { "InStrRev", "pos = 5" }, { "Len", "Len(\"" + source + "\")= 30" }, { "Asc", "Asc(\"" + source + "\") =  32" },
+				{ "Hex", "Hex(6) = 6" }, { "Oct", "Oct(6) = 6" }, { "String", "String(6, \"" + source + "\") = \"      \"" }, { "Space", "Space(6) = \"      \"" }
+			};
+			Assert.Equal(expected.Keys, form.ComboBoxActionText.Items.Cast<string>());
+			foreach (string action in expected.Keys)
+			{
+				form.ComboBoxActionText.SelectedItem = action;
+				Assert.Equal(expected[action], form.TextResultText.Text);
+				Assert.Equal(expected[action], form.LabelResultText.Text);
+			}
+			form.TextParam2.Text = "255";
+			Assert.Equal("Space(255) = \"" + new string(' ', 255) + "\"", form.TextResultText.Text);
+			form.ComboBoxActionText.SelectedItem = "Hex";
+			Assert.Equal("Hex(255) = FF", form.TextResultText.Text);
+			form.TextParam2.Text = "-1";
+			Assert.Equal("Inavlid \"Length\"", form.TextResultText.Text);
+		}
+
+		[Fact]
+		public void StatusBarTextPanelsVisibleAndEnabled()
+		{
+			frmTestStatusBar form = FormDriver.Open<frmTestStatusBar>(main);
+			Assert.Equal("SimpleText ...", form.txtSimpleText.Text);
+			form.txtSimpleText.Text = "Simple";
+			Assert.Equal("Simple", form.StatusBar1.Text);
+
+			FormDriver.Click(form.OptionNormal);
+			Assert.True(form.StatusBar1.ShowPanels);
+			form.UpDownPanelIndex.Value = 3;
+			Assert.Equal(form.StatusBar1.Panels[2].Text, form.txtPanelText.Text);
+			form.txtPanelText.Text = "Third";
+			Assert.Equal("Third", form.StatusBar1.Panels[2].Text);
+			Assert.Equal("Simple", form.StatusBar1.Text);
+
+			FormDriver.Click(form.cbVisible);
+			Assert.Equal(form.cbVisible.Checked, form.StatusBar1.Visible);
+			FormDriver.Click(form.cbEnabled);
+			Assert.Equal(form.cbEnabled.Checked, form.StatusBar1.Enabled);
+		}
+
+		[Fact]
+		public void OnErrorShowsTheResultOrTheError()
+		{
+			frmTestOnError form = FormDriver.Open<frmTestOnError>(main);
+			Assert.Equal("  =  6", form.LabelResult.Text);
+			form.UpDownDenom.Value = 3;
+			Assert.Equal("  =  4", form.LabelResult.Text);
+			Assert.Equal("Exception \"OnErrorLabel1\"", FormDriver.Answering(() => form.UpDownDenom.Value = 0).Single());
+			Assert.Equal("  =  Exception \"OnErrorLabel1\"", form.LabelResult.Text);
+
+			form.UpDownDenom.Value = 2;
+			string raised = FormDriver.Answering(() => form.ComboTest.SelectedIndex = 0).Single();
+			Assert.Equal("Exception \"OnErrorRaise\"\r\nErr.Number = -2147220990\r\nErr.Description = \"my Exception  2\"", raised);
+		}
+
+		[Fact]
+		public void DateReadoutUpdatesWhileOpen()
+		{
+			frmTestDate form = FormDriver.Open<frmTestDate>(main);
+			FormDriver.Pump(400);
+			string first = form.Text1.Text;
+			Assert.Contains("Weekday: " + DateTime.Now.DayOfWeek, first);
+			Assert.Contains("Date:      " + DateTime.Today.Day + "/" + DateTime.Today.Month + "/" + DateTime.Today.Year, first);
+			FormDriver.Pump(1300);
+			Assert.NotEqual(first, form.Text1.Text);
+		}
 	}
 }
