@@ -27,6 +27,26 @@ namespace AlroVik.Tests
 		}
 
 		[Fact]
+		public void Form2AndForm3ShowTheirControls()
+		{
+			Form2 form2 = FormDriver.Open<Form2>(main);
+			Assert.Equal(2, form2.ImageList1.Images.Count);
+			Assert.Equal(3, form2.Toolbar1.Buttons.Count);
+			Assert.Same(form2.ImageList1, form2.Toolbar1.ImageList);
+			Assert.Equal(3, form2.StatusBar1.Panels.Count);
+			Assert.Equal(3, form2.ListView1.Columns.Count);
+			Assert.True(form2.TreeView1.Visible && form2.Slider1.Visible && form2.ProgressBar1.Visible);
+
+			Form3 form3 = FormDriver.Open<Form3>(main);
+			Assert.Equal(2, form3.ImageList1.Images.Count);
+			Assert.NotNull(form3.Command1.Image);
+			Assert.NotNull(form3.Command2.Image);
+			Assert.Equal(3, form3.SSTab1.TabPages.Count);
+			Assert.Equal(3, form3.Menu.MenuItems.Cast<MenuItem>().Count(m => m.MenuItems.Count > 0));
+			Assert.True(form3.StatusBar1.Visible && form3.Toolbar1.Visible);
+		}
+
+		[Fact]
 		public void TypeCastRunsEveryCheckOk()
 		{
 			frmTestTypeCast form = FormDriver.Open<frmTestTypeCast>(main);
@@ -284,6 +304,41 @@ namespace AlroVik.Tests
 			Assert.Contains("Date:      " + DateTime.Today.Day + "/" + DateTime.Today.Month + "/" + DateTime.Today.Year, first);
 			FormDriver.Pump(1300);
 			Assert.NotEqual(first, form.Text1.Text);
+		}
+
+		/// <summary>
+		/// Clicks button, and in the file dialog that it opens types the file name and accepts it.
+		/// </summary>
+		private static void ChooseFile(Button button, string fileName)
+		{
+			using (Timer timer = new Timer { Interval = 100 })
+			{
+				timer.Tick += (sender, e) =>
+				{
+					Form dialog = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.GetType().Name == "DialogForm" && f.Visible);
+					if (dialog == null)
+						return;
+					timer.Stop();
+					Control label = dialog.Controls.Cast<Control>().Single(c => c.Text == "File name:");
+					dialog.Controls.OfType<ComboBox>().OrderBy(c => Math.Abs(c.Top - label.Top)).First().Text = fileName;
+					((Button)dialog.AcceptButton).PerformClick();
+				};
+				timer.Start();
+				button.PerformClick();
+			}
+		}
+
+		[Fact]
+		public void OpenAndSaveDialogsFillTheirBoxes()
+		{
+			frmTestCommonDialog form = FormDriver.Open<frmTestCommonDialog>(main);
+			string picture = System.IO.Path.Combine(Application.StartupPath, "picture.tif");
+			System.IO.File.WriteAllText(picture, "");
+			ChooseFile(form.cmdOpenFile, picture);
+			Assert.Equal(picture, form.TextOpenFile.Text);
+			Assert.Equal(1, form.cmbFilterIndex.SelectedIndex);
+			ChooseFile(form.cmdSaveFile, "saved");
+			Assert.StartsWith(System.IO.Path.Combine(Environment.CurrentDirectory, "saved"), form.TextSaveFile.Text);
 		}
 	}
 }
