@@ -43,4 +43,48 @@ Public Class TelraToTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub WithoutTestXlsTheRunFrameIsDisabled()
+        Dim workbook As String = Path.Combine(Application.StartupPath, "Test.xls")
+        File.Move(workbook, workbook & ".away")
+        Try
+            Using form As New frmExcel
+                Assert.StartsWith("File must exist", Answering(AddressOf form.Show).Single())
+                Assert.False(form.FrameStart.Enabled)
+            End Using
+        Finally
+            File.Move(workbook & ".away", workbook)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrintActsOnTheActiveWorkbookAndEachCloseEnablesRunAgain()
+        Using form As New frmExcel
+            form.Show()
+            form.CmdRunExcelApplication.PerformClick()
+            Dim output As New StringWriter
+            Dim standard As TextWriter = Console.Out
+            Console.SetOut(output)
+            Try
+                form.CmdPrintPreview.PerformClick()
+                form.CmdPrint.PerformClick()
+            Finally
+                Console.SetOut(standard)
+            End Try
+            Assert.Equal({"Excel: Sheet1.PrintPreview", "Excel: Sheet1.PrintOut"}, output.ToString().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
+
+            Dim app As Object = Microsoft.Office.Interop.GetObject(, "Excel.Application")
+            form.CmdWorkbookClose.PerformClick()
+            Assert.Equal(1, app.Workbooks.Count)
+            Assert.StartsWith("Book", app.ActiveWorkbook.Name)
+            For Each close As Button In {form.CmdWorkbooksClose, form.CmdQuit}
+                form.CmdRunExcelApplication.PerformClick()
+                close.PerformClick()
+                Assert.True(form.FrameStart.Enabled)
+                Assert.False(form.FrameClose.Enabled OrElse form.FramePrint.Enabled)
+            Next
+            Assert.Throws(Of Exception)(Function() Microsoft.Office.Interop.GetObject(, "Excel.Application"))
+        End Using
+    End Sub
+
 End Class
