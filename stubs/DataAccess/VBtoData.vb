@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): the Data control, which shows its caption and
+' Part of the data-access stand-in (see DataAccess.vbproj): the Data control, which shows its caption and
 ' gives the recordset of RecordSource in the database DatabaseName, opened when first used.
 Imports System.Drawing
 Imports System.Windows.Forms

@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): a connection to the sample database. The
+' Part of the data-access stand-in (see DataAccess.vbproj): a connection to the sample database. The
 ' connection string keeps the Jet provider as the programs write it; only its Data Source is read,
 ' and it names a SQLite file.
 Imports System.Data.Common

@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): the fields of a recordset's current record,
+' Part of the data-access stand-in (see DataAccess.vbproj): the fields of a recordset's current record,
 ' by name or by position.
 Namespace VBto
 

@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): a query with parameters, bound by position as
+' Part of the data-access stand-in (see DataAccess.vbproj): a query with parameters, bound by position as
 ' OLE DB binds them.
 Imports System.Data.OleDb
 Imports System.Text.RegularExpressions

@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): the parameters of a command, in order. Mono's
+' Part of the data-access stand-in (see DataAccess.vbproj): the parameters of a command, in order. Mono's
 ' OleDbParameter keeps no values (its getters throw), so the value of each parameter that
 ' CreateParameter made is kept here beside it.
 Imports System.Data.OleDb

@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): one field of a recordset's current record.
+' Part of the data-access stand-in (see DataAccess.vbproj): one field of a recordset's current record.
 Namespace VBto
 
     Public Class VBtoField

@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): a command parameter and its value.
+' Part of the data-access stand-in (see DataAccess.vbproj): a command parameter and its value.
 Imports System.Data.OleDb
 
 Namespace VBto

@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): one setting of a connection string, as
+' Part of the data-access stand-in (see DataAccess.vbproj): one setting of a connection string, as
 ' Connection.Properties("Data Source") gives it.
 Imports System.Data.Common
 

@@ -1,4 +1,4 @@
-' Part of the data-access stand-in (see VBto.vbproj): the rows of a query with a current record, as
+' Part of the data-access stand-in (see DataAccess.vbproj): the rows of a query with a current record, as
 ' an ADO recordset or a DAO Data control's recordset gives them. Edits are written to the database
 ' by Update, or when the record is left; Delete writes at once.
 Imports System.Windows.Forms
