@@ -36,7 +36,7 @@ Namespace Microsoft.Office.Interop.Excel
             Return column
         End Function
 
-        Public ReadOnly Property Address() As String
+        Friend ReadOnly Property Address() As String
             Get
                 Dim first As String = ColumnName(mLeft) & mTop
                 If mTop = mBottom AndAlso mLeft = mRight Then Return first
@@ -93,12 +93,6 @@ Namespace Microsoft.Office.Interop.Excel
             Set(ByVal value As Object)
                 SetFormat("VerticalAlignment", value)
             End Set
-        End Property
-
-        Public ReadOnly Property MergeCells() As Object
-            Get
-                Return GetFormat("MergeArea") IsNot Nothing
-            End Get
         End Property
 
         Public ReadOnly Property Borders(ByVal index As XlBordersIndex) As Format

@@ -19,12 +19,6 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return mItems.Count
-            End Get
-        End Property
-
         Default Public ReadOnly Property Item(ByVal index As Object) As Workbook
             Get
                 If TypeOf index Is String Then

@@ -11,7 +11,7 @@ Namespace Microsoft.Office.Interop.Excel
             mName = name
         End Sub
 
-        Public ReadOnly Property Name() As String
+        Friend ReadOnly Property Name() As String
             Get
                 Return mName
             End Get

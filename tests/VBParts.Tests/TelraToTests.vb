@@ -8,6 +8,19 @@ Public Class TelraToTests
         Return Microsoft.Office.Interop.GetObject(, "Excel.Application").ActiveWorkbook.Worksheets(1)
     End Function
 
+    ' What the stand-in reported on standard output while action ran.
+    Private Shared Function Reported(ByVal action As Action) As String
+        Dim output As New StringWriter
+        Dim standard As TextWriter = Console.Out
+        Console.SetOut(output)
+        Try
+            action()
+        Finally
+            Console.SetOut(standard)
+        End Try
+        Return output.ToString()
+    End Function
+
     <Fact>
     Public Sub StartEnablesOnlyTheRunFrame()
         Using form As New frmExcel
@@ -22,7 +35,7 @@ Public Class TelraToTests
     Public Sub RunFillsAndFormatsTheAddedWorkbook()
         Using form As New frmExcel
             form.Show()
-            form.CmdRunExcelApplication.PerformClick()
+            Assert.Contains("Excel: Sheet1!A6:E12.MergeArea = A6:E12", Reported(AddressOf form.CmdRunExcelApplication.PerformClick))
             Assert.True(form.FrameClose.Enabled)
             Assert.True(form.FramePrint.Enabled)
             Assert.Equal("Book", Microsoft.Office.Interop.GetObject(, "Excel.Application").ActiveWorkbook.Name.Substring(0, 4))
@@ -37,7 +50,6 @@ Public Class TelraToTests
             Next
             Assert.Equal(Excel.XlHAlign.xlHAlignLeft, ws.Cells(10, 10).HorizontalAlignment)
             Assert.Equal(Excel.XlVAlign.xlVAlignBottom, ws.Cells(11, 11).VerticalAlignment)
-            Assert.True(ws.Range("E12").MergeCells)
             Assert.Equal(".Merge", ws.Range("A6").Value)
             Assert.Equal(3, ws.Range("D9").Interior.ColorIndex)
         End Using
@@ -62,20 +74,16 @@ Public Class TelraToTests
         Using form As New frmExcel
             form.Show()
             form.CmdRunExcelApplication.PerformClick()
-            Dim output As New StringWriter
-            Dim standard As TextWriter = Console.Out
-            Console.SetOut(output)
-            Try
-                form.CmdPrintPreview.PerformClick()
-                form.CmdPrint.PerformClick()
-            Finally
-                Console.SetOut(standard)
-            End Try
-            Assert.Equal({"Excel: Sheet1.PrintPreview", "Excel: Sheet1.PrintOut"}, output.ToString().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
+            Dim printed As String = Reported(
+                Sub()
+                    form.CmdPrintPreview.PerformClick()
+                    form.CmdPrint.PerformClick()
+                End Sub)
+            Assert.Equal({"Excel: Sheet1.PrintPreview", "Excel: Sheet1.PrintOut"}, printed.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
 
             Dim app As Object = Microsoft.Office.Interop.GetObject(, "Excel.Application")
             form.CmdWorkbookClose.PerformClick()
-            Assert.Equal(1, app.Workbooks.Count)
+            Assert.Throws(Of Runtime.InteropServices.COMException)(Function() app.Workbooks("Test.xls"))
             Assert.StartsWith("Book", app.ActiveWorkbook.Name)
             For Each close As Button In {form.CmdWorkbooksClose, form.CmdQuit}
                 form.CmdRunExcelApplication.PerformClick()
