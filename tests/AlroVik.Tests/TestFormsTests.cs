@@ -337,8 +337,9 @@ namespace AlroVik.Tests
 			ChooseFile(form.cmdOpenFile, picture);
 			Assert.Equal(picture, form.TextOpenFile.Text);
 			Assert.Equal(1, form.cmbFilterIndex.SelectedIndex);
-			ChooseFile(form.cmdSaveFile, "saved");
-			Assert.StartsWith(System.IO.Path.Combine(Environment.CurrentDirectory, "saved"), form.TextSaveFile.Text);
+			string saved = System.IO.Path.Combine(Application.StartupPath, "saved");
+			ChooseFile(form.cmdSaveFile, saved);
+			Assert.StartsWith(saved, form.TextSaveFile.Text);
 		}
 	}
 }
