@@ -47,16 +47,21 @@ Public Class fVBData
     End Sub
 
     Private Sub fVBData_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ShowRecordsetValues()
-        ' Activated fires every time the form regains focus, so this edit and the delete below
-        ' repeat each time, not just at startup. Each field is written back with its own value, so
-        ' the current record passes through Edit and Update unchanged.
-        DataTableValues.Recordset.Edit()
-        DataTableValues.Recordset.Fields("Value1").Value = DataTableValues.Recordset.Fields("Value1").Value
-        DataTableValues.Recordset.Fields("Value1").Value = DataTableValues.Recordset.Fields("Value1").Value
-        DataTableValues.Recordset.Fields("Value3").Value = DataTableValues.Recordset.Fields("Value3").Value
-        DataTableValues.Recordset.Fields("Value5").Value = DataTableValues.Recordset.Fields("Value5").Value
-        DataTableValues.Recordset.Update()
+        ' An empty table has no current record to show or edit.
+        If DataTableValues.Recordset.EOF Then
+            ClearTextBoxes()
+        Else
+            ShowRecordsetValues()
+            ' Activated fires every time the form regains focus, so this edit and the delete
+            ' below repeat each time, not just at startup. Each field is written back with its own
+            ' value, so the current record passes through Edit and Update unchanged.
+            DataTableValues.Recordset.Edit()
+            DataTableValues.Recordset.Fields("Value1").Value = DataTableValues.Recordset.Fields("Value1").Value
+            DataTableValues.Recordset.Fields("Value1").Value = DataTableValues.Recordset.Fields("Value1").Value
+            DataTableValues.Recordset.Fields("Value3").Value = DataTableValues.Recordset.Fields("Value3").Value
+            DataTableValues.Recordset.Fields("Value5").Value = DataTableValues.Recordset.Fields("Value5").Value
+            DataTableValues.Recordset.Update()
+        End If
 
         Data1.RecordSource = "select * from TableItems"
         ' Any TableValues row whose Value1 is '1234' is removed on each activation. The statement

@@ -484,7 +484,10 @@ Public Class FrmTest2
 			End While
 			Call Log("Tables count: " & rs.RecordCount)
 			Call Log("MaxRecords: " & rs.MaxRecords)
+			rs.Close()
+			cn.Close()
 		Catch E As OleDbException
+			Call Log(E.Message)
 			If rs IsNot Nothing Then
 				rs.Close()
 			End If

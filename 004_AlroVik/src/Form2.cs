@@ -93,7 +93,7 @@ namespace AlroVik
 			this.ListView1ColumnHeader1 = new System.Windows.Forms.ColumnHeader();
 			this.ListView1ColumnHeader2 = new System.Windows.Forms.ColumnHeader();
 			this.components = new System.ComponentModel.Container();
-			this.ImageList1 = new System.Windows.Forms.ImageList();
+			this.ImageList1 = new System.Windows.Forms.ImageList(this.components);
 			this.Label2 = new System.Windows.Forms.Label();
 			this.Label1 = new System.Windows.Forms.Label();
 			this.SuspendLayout();

@@ -56,7 +56,7 @@ namespace AlroVik
 			System.Resources.ResourceManager resources = new System.Resources.ResourceManager(typeof(Form3));
 			this.CommonDialog1 = new System.Windows.Forms.ColorDialog();
 			this.components = new System.ComponentModel.Container();
-			this.ImageList1 = new System.Windows.Forms.ImageList();
+			this.ImageList1 = new System.Windows.Forms.ImageList(this.components);
 			this.Toolbar1 = new System.Windows.Forms.ToolBar();
 			this.Toolbar1_Btn0 = new System.Windows.Forms.ToolBarButton();
 			this.Toolbar1_Btn1 = new System.Windows.Forms.ToolBarButton();

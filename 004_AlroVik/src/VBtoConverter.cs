@@ -89,6 +89,7 @@ internal static class VBtoConverter {
         Pen pen = new Pen(color, (float)AlroVik.PictureProperties.LastPictureProps.DrawWidth);
         pen.DashStyle = (DashStyle)AlroVik.PictureProperties.LastPictureProps.DrawStyle;
         graphics.DrawLine(pen, x1, y1, x2, y2);
+        pen.Dispose();
         // The end point becomes the current position, so LineTo and LineToStep continue from here.
         CurrentX = x2;
         CurrentY = y2;
@@ -134,11 +135,13 @@ internal static class VBtoConverter {
     internal static void Box(Control target, int x1, int y1, int x2, int y2, Color color, string mode) {
         Graphics graphics = target.CreateGraphics();
         if (mode == "BF") {
-            graphics.FillRectangle(new SolidBrush(color), x1, y1, x2 - x1, y2 - y1);
+            using (SolidBrush brush = new SolidBrush(color))
+                graphics.FillRectangle(brush, x1, y1, x2 - x1, y2 - y1);
         } else {
             Pen pen = new Pen(color, (float)AlroVik.PictureProperties.LastPictureProps.DrawWidth);
             pen.DashStyle = (DashStyle)AlroVik.PictureProperties.LastPictureProps.DrawStyle;
             graphics.DrawRectangle(pen, x1, y1, x2 - x1, y2 - y1);
+            pen.Dispose();
         }
         // Only the far corner becomes the current position, the same as after a line.
         CurrentX = x2;
@@ -191,6 +194,7 @@ internal static class VBtoConverter {
             // The bounding square is centred on the centre point: xc 50 and r 10 span 40 to 60,
             // width 20.
             graphics.DrawEllipse(pen, xc - r, yc - r, r * 2, r * 2);
+            pen.Dispose();
         } else {
             if (fillStyle == 0) {
                 brush = new SolidBrush(AlroVik.PictureProperties.LastPictureProps.FillColor);
@@ -198,6 +202,7 @@ internal static class VBtoConverter {
                 brush = new HatchBrush((HatchStyle)fillStyle, AlroVik.PictureProperties.LastPictureProps.FillColor);
             }
             graphics.FillEllipse(brush, xc - r, yc - r, r * 2, r * 2);
+            brush.Dispose();
         }
         if (graphics != null) {
             graphics.Dispose();
@@ -219,6 +224,7 @@ internal static class VBtoConverter {
             // start and sweep are negated. The sweep is end minus start: start 0 and end π/2 give
             // start angle 0 and sweep -90, a quarter arc drawn upward.
             graphics.DrawArc(pen, xc - r, yc - r, r * 2, r * 2, (int)(-startDegrees), (int)(-(float)(endRadians / Math.PI * 180d - startDegrees)));
+            pen.Dispose();
             if (graphics != null) {
                 graphics.Dispose();
             }
@@ -240,7 +246,8 @@ internal static class VBtoConverter {
     internal static void PSet(Control target, int x, int y, Color color) {
         Graphics graphics = target.CreateGraphics();
         // A line one pixel long marks the point.
-        graphics.DrawLine(new Pen(color, 1f), x, y, x, y + 1);
+        using (Pen pen = new Pen(color, 1f))
+            graphics.DrawLine(pen, x, y, x, y + 1);
         if (graphics != null) {
             graphics.Dispose();
         }
@@ -250,7 +257,8 @@ internal static class VBtoConverter {
         int pixelY = (int)(y / 15d);
         int pixelX = (int)(x / 15d);
         Graphics graphics = target.CreateGraphics();
-        graphics.DrawLine(new Pen(color, 1f), pixelX, pixelY, pixelX, pixelY + 1);
+        using (Pen pen = new Pen(color, 1f))
+            graphics.DrawLine(pen, pixelX, pixelY, pixelX, pixelY + 1);
         if (graphics != null) {
             graphics.Dispose();
         }
@@ -258,7 +266,7 @@ internal static class VBtoConverter {
 
     internal static void PrintAt(Control target, string text, float x, float y) {
         Graphics graphics = target.CreateGraphics();
-        graphics.DrawString(text, target.Font, new SolidBrush(Color.Black), x, y);
+        graphics.DrawString(text, target.Font, Brushes.Black, x, y);
         if (graphics != null) {
             graphics.Dispose();
         }
@@ -268,7 +276,7 @@ internal static class VBtoConverter {
         float x = CurrentX;
         float y = CurrentY;
         Graphics graphics = target.CreateGraphics();
-        graphics.DrawString(text, target.Font, new SolidBrush(Color.Black), x, y);
+        graphics.DrawString(text, target.Font, Brushes.Black, x, y);
         if (graphics != null) {
             graphics.Dispose();
         }

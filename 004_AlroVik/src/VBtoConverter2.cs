@@ -35,9 +35,10 @@ namespace AlroVik
 		/// </summary>
 		public static void Show(ref frmMain pForm, int Modal)
 		{
-			// The dialog branch does not check IsDisposed, so it calls ShowDialog on whatever
-			// instance the reference holds, even one that is already closed. Only the modeless
-			// path replaces a disposed instance.
+			// A closed form is disposed and ShowDialog throws on it, so the dialog branch too
+			// gets a fresh instance first.
+			if (pForm.IsDisposed)
+				pForm = new frmMain();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -58,6 +59,8 @@ namespace AlroVik
 		/// </summary>
 		public static void Show(ref Form1 pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new Form1();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -71,6 +74,8 @@ namespace AlroVik
 		}
 		public static void Show(ref Form2 pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new Form2();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -88,6 +93,8 @@ namespace AlroVik
 		}
 		public static void Show(ref Form3 pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new Form3();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -105,6 +112,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestCommonDialog pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestCommonDialog();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -118,6 +127,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestVisible pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestVisible();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -131,6 +142,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestFormProperty pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestFormProperty();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -148,6 +161,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestEvents pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestEvents();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -161,6 +176,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestListBox pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestListBox();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -174,6 +191,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestMsgBox pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestMsgBox();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -187,6 +206,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestString pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestString();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -200,6 +221,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestDoWhile pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestDoWhile();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -213,6 +236,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestSelect pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestSelect();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -226,6 +251,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestMath pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestMath();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -243,6 +270,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestTimer pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestTimer();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -256,6 +285,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestLen pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestLen();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -269,6 +300,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestArray pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestArray();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -282,6 +315,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestMisc pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestMisc();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -295,6 +330,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestGDI pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestGDI();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -308,6 +345,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestCursor pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestCursor();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -321,6 +360,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestTypeCast pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestTypeCast();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -334,6 +375,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestLike pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestLike();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -347,6 +390,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestExpression pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestExpression();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -360,6 +405,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestModuleClass pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestModuleClass();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -377,6 +424,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestReDim pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestReDim();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -390,6 +439,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestOnError pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestOnError();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -403,6 +454,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestListView pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestListView();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -416,6 +469,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestControlArrays pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestControlArrays();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -429,6 +484,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestAutoDim pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestAutoDim();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -442,6 +499,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestInputBox pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestInputBox();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -455,6 +514,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestPropertyGetLet pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestPropertyGetLet();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -468,6 +529,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestPrinter pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestPrinter();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -481,6 +544,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestTabStrip pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestTabStrip();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -494,6 +559,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestNamedArgs pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestNamedArgs();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -507,6 +574,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestFontProperty pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestFontProperty();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -520,6 +589,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestPaint pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestPaint();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -533,6 +604,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestStatusBar pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestStatusBar();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -546,6 +619,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestTreeView pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestTreeView();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -559,6 +634,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestDeclare pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestDeclare();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -572,6 +649,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestExtConsts pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestExtConsts();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -585,6 +664,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestDate pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestDate();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else
@@ -602,6 +683,8 @@ namespace AlroVik
 		}
 		public static void Show(ref frmTestFileSystemObject pForm, int Modal)
 		{
+			if (pForm.IsDisposed)
+				pForm = new frmTestFileSystemObject();
 			if (Modal > 0)
 				pForm.ShowDialog();
 			else

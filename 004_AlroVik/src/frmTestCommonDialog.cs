@@ -297,9 +297,9 @@ private System.ComponentModel.Container components;
 				CommonDialogSave.FilterIndex = 3;
 				CommonDialogSave.FileName = "xFile";
 				CommonDialogSave.DefaultExt = "Au";
-				// The dialog result is not checked, so on cancel the box shows whatever FileName
-				// holds, first "xFile".
-				CommonDialogSave.ShowDialog();
+				// On cancel the box keeps the file chosen before.
+				if (CommonDialogSave.ShowDialog() != System.Windows.Forms.DialogResult.OK)
+					return;
 				TextSaveFile.Text = CommonDialogSave.FileName;
 			}
 			catch
@@ -308,7 +308,8 @@ private System.ComponentModel.Container components;
 		}
 		private void cmdOpenFile_Click(Object eventSender, EventArgs eventArgs)
 		{
-			// Any exception is swallowed and the text fields keep their old values.
+			// On any exception, such as a malformed filter, its message is shown and the text
+			// fields keep their old values.
 			try
 			{
 				//assigns property values
@@ -322,13 +323,15 @@ private System.ComponentModel.Container components;
 				{
 					return;
 				}
-				// Maps the filter the user last chose back to the combo.
-				cmbFilterIndex.SelectedIndex = CommonDialogOpen.FilterIndex - 1;
+				// Maps the filter the user last chose back to the combo, where it has an item.
+				if (CommonDialogOpen.FilterIndex <= cmbFilterIndex.Items.Count)
+					cmbFilterIndex.SelectedIndex = CommonDialogOpen.FilterIndex - 1;
 				TextOpenFile.Text = new System.IO.DirectoryInfo(CommonDialogOpen.FileName).Name;
 				TextOpenFile.Text = CommonDialogOpen.FileName;
 			}
-			catch
+			catch (Exception ex)
 			{
+				System.Windows.Forms.MessageBox.Show(ex.Message);
 			}
 		}
 	} // frmTestCommonDialog

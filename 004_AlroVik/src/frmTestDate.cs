@@ -198,7 +198,8 @@ namespace AlroVik
         private void InitializeComponent()
         {
             System.Resources.ResourceManager resources = new System.Resources.ResourceManager(typeof(frmTestDate));
-            this.TimerNow = new System.Windows.Forms.Timer();
+            this.components = new System.ComponentModel.Container();
+            this.TimerNow = new System.Windows.Forms.Timer(this.components);
             this.Text1 = new System.Windows.Forms.TextBox();
             this.Label1 = new System.Windows.Forms.Label();
             this.SuspendLayout();

@@ -82,8 +82,15 @@ namespace AlroVik
         // Set Left,Top,Width,Height
         private void SetLTWH()
         {
-            // double.Parse throws on empty or non-numeric text; Convert.ToInt32 rounds halves to
-            // even, so 10.5 becomes 10 and 11.5 becomes 12.
+            // double.Parse throws on empty or non-numeric text, so such text gets a prompt and
+            // nothing changes; Convert.ToInt32 rounds halves to even, so 10.5 becomes 10 and 11.5
+            // becomes 12.
+            if (!Microsoft.VisualBasic.Information.IsNumeric(TextL.Text) || !Microsoft.VisualBasic.Information.IsNumeric(TextT.Text)
+                || !Microsoft.VisualBasic.Information.IsNumeric(frmTestFormProperty.InstancePtr.TextW.Text) || !Microsoft.VisualBasic.Information.IsNumeric(frmTestFormProperty.InstancePtr.TextH.Text))
+            {
+                MessageBox.Show("Please, input only numbers");
+                return;
+            }
             Left = Convert.ToInt32(double.Parse(TextL.Text));
             Top = Convert.ToInt32(double.Parse(TextT.Text));
 

@@ -451,9 +451,10 @@ namespace AlroVik
 		{
 			
 			ind = (int) UpDownIndex.Value;
-			// There is no count check, so an index at or past the item count throws
-			// ArgumentOutOfRangeException. The same holds for the read, write and select handlers
-			// below.
+			// An index at or past the item count names no item, so the click does nothing. The
+			// same holds for the read, write and select handlers below.
+			if (ind >= LB.Items.Count)
+				return;
 			LB.Items.RemoveAt(ind);
 		}
 
@@ -461,18 +462,24 @@ namespace AlroVik
 		{
 			
 			ind = (int) UpDownIndex.Value;
+			if (ind >= CB.Items.Count)
+				return;
 			CB.Items.RemoveAt(ind);
 		}
 
 		private void CmdSetStringLB_Click(System.Object sender, System.EventArgs e)
 		{
 			ind = (int) UpDownIndex.Value;
+			if (ind >= LB.Items.Count)
+				return;
 			LB.Items[ind] = TextAdd.Text;
 		}
 
 		private void CmdSetStringCB_Click(System.Object sender, System.EventArgs e)
 		{
 			ind = (int) UpDownIndex.Value;
+			if (ind >= CB.Items.Count)
+				return;
 			CB.Items[ind] = TextAdd.Text;
 		}
 
@@ -480,6 +487,8 @@ namespace AlroVik
 		{
 			
 			ind = (int) UpDownIndex.Value;
+			if (ind >= LB.Items.Count)
+				return;
 			MessageBox.Show(LB.Items[ind].ToString());
 		}
 
@@ -487,6 +496,8 @@ namespace AlroVik
 		{
 			string s = "";
 			ind = (int) UpDownIndex.Value;
+			if (ind >= CB.Items.Count)
+				return;
 			s = CB.Items[ind].ToString();
 			MessageBox.Show(s);
 		}
@@ -495,6 +506,8 @@ namespace AlroVik
 		{
 			
 			ind = (int) UpDownIndex.Value;
+			if (ind >= LB.Items.Count)
+				return;
 			// The 0..4 range always fits in Int16, and the value widens back to int.
 			LB.SelectedIndex = Convert.ToInt16(ind);
 		}
@@ -503,6 +516,8 @@ namespace AlroVik
 		{
 			
 			ind = (int) UpDownIndex.Value;
+			if (ind >= CB.Items.Count)
+				return;
 			CB.SelectedIndex = Convert.ToInt16(ind);
 		}
 

@@ -101,8 +101,9 @@ namespace AlroVik
 				// fills Err before throwing, so the handler shows both.
 				Information.Err().Raise(-2147220992 + Denom, null, "my Exception " + Conversion.Str(Denom), null, null);
 			}
-			catch
+			catch (Exception ex)
 			{ 
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				myOnException("OnErrorRaise");
 
 			}
@@ -114,8 +115,11 @@ namespace AlroVik
 				// On évite la division par zéro par myOnException
 				myAction();
 			}
-			catch
+			catch (Exception ex)
 			{ 
+				// As On Error does, the caught error becomes Err, so the handler reports it and not
+				// an earlier one.
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				myOnException("OnErrorLabel1");
 			}
 		}

@@ -326,8 +326,17 @@ namespace AlroVik
                 return;
             }
             // Convert.ToInt32 rounds to nearest with halves to even: "76.6" gives 77 and "6.5"
-            // gives 6. Values beyond the Int32 range throw OverflowException.
-            int I = Convert.ToInt32(double.Parse(TestExpression));
+            // gives 6. Values beyond the Int32 range throw OverflowException and get a prompt.
+            int I;
+            try
+            {
+                I = Convert.ToInt32(double.Parse(TestExpression));
+            }
+            catch (OverflowException)
+            {
+                this.LabelMess.Text = "Please, input a number from -2147483648 to 2147483647";
+                return;
+            }
             switch ( I )
             {
                 case 0: 
@@ -429,8 +438,16 @@ namespace AlroVik
                 return;
             }
             // Int16 holds -32768 to 32767; "40000" passes IsNumeric, but Convert.ToInt16 throws
-            // OverflowException on it. Rounding is to nearest, with halves to even.
-            Test2Int(Convert.ToInt16(double.Parse(TestExpression)));
+            // OverflowException on it, and it gets a prompt. Rounding is to nearest, with halves
+            // to even.
+            try
+            {
+                Test2Int(Convert.ToInt16(double.Parse(TestExpression)));
+            }
+            catch (OverflowException)
+            {
+                this.LabelMess.Text = "Please, input a number from -32768 to 32767";
+            }
         }
         private void Test3(string TestExpressionStr)
         {

@@ -61,7 +61,7 @@ namespace AlroVik
 				} else if (Convert.ToString(strSelectCase1) == "RTrim") {
 					strGetNewString = Strings.RTrim(S);
 				} else if (Convert.ToString(strSelectCase1) == "Mid") {
-					if (! Information.IsNumeric(strStart)) {
+					if (! Information.IsNumeric(strStart) || Math.Abs(double.Parse(strStart)) > int.MaxValue) {
 						strGetNewString = "Inavlid \"Start\"";
 						return strGetNewString;
 					};
@@ -74,9 +74,9 @@ namespace AlroVik
 						strGetNewString = "Inavlid \"Start\"";
 						return strGetNewString;
 					};
-					// An empty or non-numeric Length makes Mid take everything from Start to the
-					// end.
-					if (Information.IsNumeric(strLength)) {
+					// An empty or non-numeric Length, or one beyond the Int32 range, makes Mid take
+					// everything from Start to the end.
+					if (Information.IsNumeric(strLength) && Math.Abs(double.Parse(strLength)) <= int.MaxValue) {
 						lngVar = Convert.ToInt32(double.Parse(strLength));
 						if (lngVar < 0) {
 							strGetNewString = "Inavlid \"Start\"";
@@ -88,8 +88,8 @@ namespace AlroVik
 					} else {
 						strGetNewString = Strings.Mid(S, n);
 					};
-				} else if (Convert.ToString(strSelectCase1) == "Left" || Convert.ToString(strSelectCase1) == "Right" || Convert.ToString(strSelectCase1) == "Space" || Convert.ToString(strSelectCase1) == "Hex" || Convert.ToString(strSelectCase1) == "Oct" || Convert.ToString(strSelectCase1) == "String" || Convert.ToString(strSelectCase1) == "Asc") {
-					if (! Information.IsNumeric(strLength)) {
+				} else if (Convert.ToString(strSelectCase1) == "Left" || Convert.ToString(strSelectCase1) == "Right" || Convert.ToString(strSelectCase1) == "Space" || Convert.ToString(strSelectCase1) == "Hex" || Convert.ToString(strSelectCase1) == "Oct" || Convert.ToString(strSelectCase1) == "String") {
+					if (! Information.IsNumeric(strLength) || Math.Abs(double.Parse(strLength)) > int.MaxValue) {
 						strGetNewString = "Inavlid \"Length\"";
 						return strGetNewString;
 					};
@@ -116,19 +116,21 @@ namespace AlroVik
 						strGetNewString = "Hex(" + lngVar.ToString() + ") = " + Convert.ToString(Convert.ToInt32(lngVar), 16).ToUpper();
 					};
 					if (Convert.ToString(strSelectCase1) == "Oct") {
-						// Convert.ToInt16 throws OverflowException above 32767, which limits the
-						// input range; 8 gives "10".
-						strGetNewString = "Oct(" + lngVar.ToString() + ") = " + Convert.ToString(Convert.ToInt16(lngVar), 8).ToUpper();
+						// 8 gives "10".
+						strGetNewString = "Oct(" + lngVar.ToString() + ") = " + Convert.ToString(Convert.ToInt32(lngVar), 8).ToUpper();
 					}
-					if (Convert.ToString(strSelectCase1) == "Asc")
-					{
-						// Needs at least one source character. The result is its UTF-16 code, and
-						// Str puts a space before non-negative numbers, so "A" gives " 65".
-						strGetNewString = "Asc(\"" + S + "\") = " + Conversion.Str(Convert.ToInt32(S[0]));
-					}
+				} else if (Convert.ToString(strSelectCase1) == "Asc") {
+					// Takes no length. Needs at least one source character. The result is its
+					// UTF-16 code, and Str puts a space before non-negative numbers, so "A" gives
+					// " 65".
+					if (S.Length == 0) {
+						strGetNewString = "Invalid \"Source text\"";
+						return strGetNewString;
+					};
+					strGetNewString = "Asc(\"" + S + "\") = " + Conversion.Str(Convert.ToInt32(S[0]));
 				} else if (Convert.ToString(strSelectCase1) == "InStr" || Convert.ToString(strSelectCase1) == "InStrRev") {
 					int intPos = 0;
-					if (! Information.IsNumeric(strStart)) {
+					if (! Information.IsNumeric(strStart) || Math.Abs(double.Parse(strStart)) > int.MaxValue) {
 						strGetNewString = "Inavlid \"Start\"";
 						return strGetNewString;
 					};

@@ -78,14 +78,15 @@ namespace AlroVik
 		{
 			System.Resources.ResourceManager resources = new System.Resources.ResourceManager(typeof(frmTestTimer));
 			this.Frame2 = new System.Windows.Forms.GroupBox();
-			this.TimerClock = new System.Windows.Forms.Timer();
+			this.components = new System.ComponentModel.Container();
+			this.TimerClock = new System.Windows.Forms.Timer(this.components);
 			this.CmdStart = new System.Windows.Forms.Button();
 			this.CmdReset = new System.Windows.Forms.Button();
 			this.IDC_TIME = new System.Windows.Forms.Label();
 			this.Frame1 = new System.Windows.Forms.GroupBox();
-			this.Timer1 = new System.Windows.Forms.Timer();
+			this.Timer1 = new System.Windows.Forms.Timer(this.components);
 			this.cbTimer1 = new System.Windows.Forms.CheckBox();
-			this.Timer2 = new System.Windows.Forms.Timer();
+			this.Timer2 = new System.Windows.Forms.Timer(this.components);
 			this.txtTimer1 = new System.Windows.Forms.TextBox();
 			this.txtTimer1Interval = new System.Windows.Forms.TextBox();
 			this.txtTimer2Interval = new System.Windows.Forms.TextBox();
@@ -336,9 +337,11 @@ namespace AlroVik
 		private void ResetInterval()
 		{
 			// The text is parsed as double and rounded, so "250.6" gives 251. Empty or non-numeric
-			// text throws, and a value below 1 is rejected by Timer.Interval.
-			Timer1.Interval = System.Convert.ToInt32(double.Parse(txtTimer1Interval.Text));
-			Timer2.Interval = System.Convert.ToInt32(double.Parse(txtTimer2Interval.Text));
+			// text, or a value below 1, which Timer.Interval rejects, leaves that interval as it was.
+			if (Information.IsNumeric(txtTimer1Interval.Text) && double.Parse(txtTimer1Interval.Text) >= 1)
+				Timer1.Interval = System.Convert.ToInt32(double.Parse(txtTimer1Interval.Text));
+			if (Information.IsNumeric(txtTimer2Interval.Text) && double.Parse(txtTimer2Interval.Text) >= 1)
+				Timer2.Interval = System.Convert.ToInt32(double.Parse(txtTimer2Interval.Text));
 		}
 
 		private void cbTimer1_Click(Object eventSender, EventArgs eventArgs)

@@ -78,6 +78,10 @@ namespace AlroVik.Tests
 			form.CmdReset.PerformClick();
 			Assert.Equal("00:00", form.IDC_TIME.Text);
 			Assert.Equal("Start", form.CmdStart.Text);
+
+			form.txtTimer1Interval.Text = "";
+			FormDriver.Click(form.cbTimer1);
+			Assert.True(form.Timer1.Enabled);
 		}
 
 		[Fact]
@@ -201,7 +205,11 @@ namespace AlroVik.Tests
 				Assert.Equal("ListCount: " + Microsoft.VisualBasic.Conversion.Str(count + 1) + "\r\nListIndex: 2", FormDriver.Answering(buttons[6].PerformClick).Single());
 				buttons[7].PerformClick();
 				Assert.Equal(0, list.Item2.Count);
-				Assert.Throws<ArgumentOutOfRangeException>(() => buttons[2].PerformClick());
+				buttons[2].PerformClick();
+				buttons[3].PerformClick();
+				buttons[5].PerformClick();
+				Assert.Empty(FormDriver.Answering(buttons[4].PerformClick));
+				Assert.Equal(0, list.Item2.Count);
 			}
 		}
 
@@ -228,6 +236,12 @@ namespace AlroVik.Tests
 			}
 			form.ComboSelect.Text = "abc";
 			Assert.Equal("Please, input only numbers", form.LabelMess.Text);
+			form.ComboTestNumber.SelectedIndex = 2;
+			form.ComboSelect.Text = "40000";
+			Assert.Equal("Please, input a number from -32768 to 32767", form.LabelMess.Text);
+			form.ComboTestNumber.SelectedIndex = 0;
+			form.ComboSelect.Text = "3000000000";
+			Assert.Equal("Please, input a number from -2147483648 to 2147483647", form.LabelMess.Text);
 		}
 
 		[Fact]
@@ -255,6 +269,14 @@ namespace AlroVik.Tests
 			Assert.Equal("Hex(255) = FF", form.TextResultText.Text);
 			form.TextParam2.Text = "-1";
 			Assert.Equal("Inavlid \"Length\"", form.TextResultText.Text);
+			form.ComboBoxActionText.SelectedItem = "Oct";
+			form.TextParam2.Text = "40000";
+			Assert.Equal("Oct(40000) = 116100", form.TextResultText.Text);
+			form.TextParam2.Text = "3000000000";
+			Assert.Equal("Inavlid \"Length\"", form.TextResultText.Text);
+			form.ComboBoxActionText.SelectedItem = "Asc";
+			form.TextSource.Text = "";
+			Assert.Equal("Invalid \"Source text\"", form.TextResultText.Text);
 		}
 
 		[Fact]
@@ -286,12 +308,15 @@ namespace AlroVik.Tests
 			Assert.Equal("  =  6", form.LabelResult.Text);
 			form.UpDownDenom.Value = 3;
 			Assert.Equal("  =  4", form.LabelResult.Text);
-			Assert.Equal("Exception \"OnErrorLabel1\"", FormDriver.Answering(() => form.UpDownDenom.Value = 0).Single());
+			string overflow = "Exception \"OnErrorLabel1\"\r\nErr.Number =  6\r\nErr.Description = \"Value was either too large or too small for an Int32.\"";
+			Assert.Equal(overflow, FormDriver.Answering(() => form.UpDownDenom.Value = 0).Single());
 			Assert.Equal("  =  Exception \"OnErrorLabel1\"", form.LabelResult.Text);
 
 			form.UpDownDenom.Value = 2;
 			string raised = FormDriver.Answering(() => form.ComboTest.SelectedIndex = 0).Single();
 			Assert.Equal("Exception \"OnErrorRaise\"\r\nErr.Number = -2147220990\r\nErr.Description = \"my Exception  2\"", raised);
+			form.ComboTest.SelectedIndex = 1;
+			Assert.Equal(overflow, FormDriver.Answering(() => form.UpDownDenom.Value = 0).Single());
 		}
 
 		[Fact]
@@ -304,6 +329,8 @@ namespace AlroVik.Tests
 			Assert.Contains("Date:      " + DateTime.Today.Day + "/" + DateTime.Today.Month + "/" + DateTime.Today.Year, first);
 			FormDriver.Pump(1300);
 			Assert.NotEqual(first, form.Text1.Text);
+			form.Close();
+			Assert.False(form.TimerNow.Enabled);
 		}
 
 		/// <summary>

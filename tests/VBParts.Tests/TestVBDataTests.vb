@@ -53,6 +53,15 @@ Public Class TestVBDataTests
     End Sub
 
     <Fact>
+    Public Sub AnEmptyTableOpensWithBlankCopies()
+        Dim db As String = FreshDatabase(DatabasePath)
+        Query(db, "delete from TableValues")
+        Using form As fVBData = Opened()
+            Assert.Equal({"", "", ""}, Copies(form))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MovesKeepTheEndRecordAtEitherEnd()
         FreshDatabase(DatabasePath)
         Using form As fVBData = Opened()
