@@ -338,12 +338,19 @@ namespace AlroVik.Tests
 		/// </summary>
 		private static void ChooseFile(Button button, string fileName)
 		{
+			DateTime shown = DateTime.MaxValue;
 			using (Timer timer = new Timer { Interval = 100 })
 			{
 				timer.Tick += (sender, e) =>
 				{
 					Form dialog = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.GetType().Name == "DialogForm" && f.Visible);
 					if (dialog == null)
+						return;
+					// Mono's file view makes its thumbnails on a thread that deadlocks with a close
+					// while it runs, so the dialog gets a second to finish them.
+					if (shown == DateTime.MaxValue)
+						shown = DateTime.Now;
+					if (DateTime.Now < shown.AddSeconds(1))
 						return;
 					timer.Stop();
 					Control label = dialog.Controls.Cast<Control>().Single(c => c.Text == "File name:");
