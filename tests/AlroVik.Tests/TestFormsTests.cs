@@ -338,7 +338,7 @@ namespace AlroVik.Tests
 		/// </summary>
 		private static void ChooseFile(Button button, string fileName)
 		{
-			DateTime shown = DateTime.MaxValue;
+			int ticksShown = 0;
 			using (Timer timer = new Timer { Interval = 100 })
 			{
 				timer.Tick += (sender, e) =>
@@ -347,10 +347,8 @@ namespace AlroVik.Tests
 					if (dialog == null)
 						return;
 					// Mono's file view makes its thumbnails on a thread that deadlocks with a close
-					// while it runs, so the dialog gets a second to finish them.
-					if (shown == DateTime.MaxValue)
-						shown = DateTime.Now;
-					if (DateTime.Now < shown.AddSeconds(1))
+					// while it runs, so the dialog gets ten ticks, a second, to finish them.
+					if (++ticksShown < 10)
 						return;
 					timer.Stop();
 					Control label = dialog.Controls.Cast<Control>().Single(c => c.Text == "File name:");
