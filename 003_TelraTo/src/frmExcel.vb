@@ -6,16 +6,16 @@ Public Class frmExcel
     Private sWB As String
 
     Private Sub CmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdPrint.Click
-        Dim xlsapp As Excel.Application
+        Dim xlsApp As Excel.Application
         ' Needs a running instance; FramePrint is enabled only after the Run button completes.
-        xlsapp = GetObject(, "Excel.Application")
-        xlsapp.Worksheets(1).PrintOut()
+        xlsApp = GetObject(, "Excel.Application")
+        xlsApp.Worksheets(1).PrintOut()
     End Sub
 
     Private Sub CmdPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdPrintPreview.Click
-        Dim xlsapp As Excel.Application
-        xlsapp = GetObject(, "Excel.Application")
-        xlsapp.Worksheets(1).PrintPreview()
+        Dim xlsApp As Excel.Application
+        xlsApp = GetObject(, "Excel.Application")
+        xlsApp.Worksheets(1).PrintPreview()
     End Sub
 
     Private Sub CmdRunExcelApplication_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRunExcelApplication.Click
@@ -60,9 +60,9 @@ Public Class frmExcel
         xlsApp.Worksheets(1).Cells(3, 2).Value = "xlsbook1.Worksheets(1).Cells(3, 3).Value"
 
         With xlsApp.Worksheets(1).Range(xlsApp.Worksheets(1).Cells(4, 2), xlsApp.Worksheets(1).Cells(4, 2)).Borders(Excel.XlBordersIndex.xlEdgeBottom)
-            xlsApp.Worksheets(1).Range(xlsApp.Worksheets(1).Cells(4, 2), xlsApp.Worksheets(1).Cells(4, 2)).Borders(Excel.XlBordersIndex.xlEdgeBottom).LineStyle = Excel.XlLineStyle.xlContinuous
-            xlsApp.Worksheets(1).Range(xlsApp.Worksheets(1).Cells(4, 2), xlsApp.Worksheets(1).Cells(4, 2)).Borders(Excel.XlBordersIndex.xlEdgeBottom).ColorIndex = 0
-            xlsApp.Worksheets(1).Range(xlsApp.Worksheets(1).Cells(4, 2), xlsApp.Worksheets(1).Cells(4, 2)).Borders(Excel.XlBordersIndex.xlEdgeBottom).Weight = 2
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .Weight = 2
         End With
 
         ' One value fills every cell of A5:E5.
@@ -91,9 +91,9 @@ Public Class frmExcel
     Private Sub CmdQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdQuit.Click
         FrameClose.Enabled = False
         Application.DoEvents()
-        Dim xlsapp As Excel.Application
-        xlsapp = GetObject(, "Excel.Application")
-        xlsapp.Quit()
+        Dim xlsApp As Excel.Application
+        xlsApp = GetObject(, "Excel.Application")
+        xlsApp.Quit()
         FrameStart.Enabled = True
         FramePrint.Enabled = False
     End Sub
@@ -101,9 +101,9 @@ Public Class frmExcel
     Private Sub CmdWorkbooksClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdWorkbooksClose.Click
         FrameClose.Enabled = False
         Application.DoEvents()
-        Dim xlsapp As Excel.Application
-        xlsapp = GetObject(, "Excel.Application")
-        xlsapp.Workbooks.Close()
+        Dim xlsApp As Excel.Application
+        xlsApp = GetObject(, "Excel.Application")
+        xlsApp.Workbooks.Close()
         FrameStart.Enabled = True
         FramePrint.Enabled = False
     End Sub
@@ -111,11 +111,11 @@ Public Class frmExcel
     Private Sub CmdWorkbookClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdWorkbookClose.Click
         FrameClose.Enabled = False
         Application.DoEvents()
-        Dim xlsapp As Excel.Application
-        xlsapp = GetObject(, "Excel.Application")
+        Dim xlsApp As Excel.Application
+        xlsApp = GetObject(, "Excel.Application")
         ' False discards changes without a prompt. Only the Test.xls workbook closes; the added
         ' workbook stays open.
-        xlsapp.Workbooks(sWB).Close(False)
+        xlsApp.Workbooks(sWB).Close(False)
         FrameStart.Enabled = True
         FramePrint.Enabled = False
     End Sub
