@@ -16,7 +16,7 @@ Public Class FrmTest2
 	'  Tests        ============================================
 	'=========================================================
 	
-	Private Sub OutFields(ByVal rs As VBto.VBtoRecordset)
+	Private Sub OutFields(ByVal rs As VBto.VBtoRecordSet)
 	' This logs the column names twice, once by index and once through the Fields collection. Both
 	' lines should be the same, for example "Fields[3]: A; B; C;".
 	Dim I As Integer
@@ -33,7 +33,7 @@ Public Class FrmTest2
 		' This uses the Fields collection
 		strFields = "Fields[" & rs.ColumnCount & "]:"
 		For	Each Field In rs.Fields
-			strFields = strFields & " " & field.Name & ";"
+			strFields = strFields & " " & Field.Name & ";"
 		Next 
 		Call Log(strFields)
 		
@@ -94,7 +94,7 @@ Public Class FrmTest2
 		If rs.State = ConnectionState.Open Then
 			rs.Close()
 		End If
-		rs.open("select * from TableValues", cn)
+		rs.Open("select * from TableValues", cn)
 		
 		Call OutFields(rs)
 		
@@ -158,7 +158,6 @@ Public Class FrmTest2
 	
 	Dim rs As New VBto.VBtoRecordSet()
 		
-		strCmd = ""
 		strCmd = "select * from TableValues"
 		
 		rs.Open(strCmd, cn)
@@ -190,7 +189,6 @@ Public Class FrmTest2
 	
 	Dim rs As New VBto.VBtoRecordSet()
 		
-		strCmd = ""
 		strCmd = "select * from TableValues"
 		
 		rs.Open(strCmd, cn)
@@ -211,8 +209,6 @@ Public Class FrmTest2
 	
 	Private Sub ADOTest1_5(ByVal strCon As String)
 	Dim cn As New VBto.VBtoConnection()
-	Dim typ As Object
-	Dim iCount As Integer
 	
 		With cn
 			.ConnectionString = strCon
@@ -224,13 +220,11 @@ Public Class FrmTest2
 		If rs.State = ConnectionState.Open Then
 			rs.Close()
 		End If
-		rs.open("select * from TableValues", cn)
+		rs.Open("select * from TableValues", cn)
 		
 		' The sort is set after Open and before MoveFirst, so the loop below lists rows in
 		' ascending Value2 order.
 		rs.Sort = "Value2"
-		
-		iCount = 0
 		
 		Call OutFields(rs)
 		
@@ -326,7 +320,7 @@ Public Class FrmTest2
 	
 	Private Sub ADOTest4(ByVal strCon As String)
 	Dim cn As New VBto.VBtoConnection()
-	Dim rs As New VBto.VBToRecordSet()
+	Dim rs As New VBto.VBtoRecordSet()
 	Dim cmd As New VBto.VBtoCommand()
 	Dim prm As OleDbParameter
 	
@@ -363,7 +357,7 @@ Public Class FrmTest2
 	
 	Private Sub ADOTest4_1(ByVal strCon As String)
 	Dim cn As New VBto.VBtoConnection()
-	Dim rs As New VBto.VBToRecordSet()
+	Dim rs As New VBto.VBtoRecordSet()
 	Dim cmd As New VBto.VBtoCommand()
 	Dim prm As OleDbParameter
 	
@@ -418,7 +412,7 @@ Public Class FrmTest2
 				.MoveNext()
 			End While
 			
-			List1.Items.Add((""))
+			List1.Items.Add("")
 			
 			.MoveLast()
 			' This permanently removes the last row from the database. The AddNew below puts one
@@ -447,7 +441,7 @@ Public Class FrmTest2
 			End With
 			rs.Update()
 			
-			List1.Items.Add((""))
+			List1.Items.Add("")
 			
 			rs.MoveFirst()
 			
@@ -577,7 +571,7 @@ Public Class FrmTest2
 	Private Sub Log(ByVal Msg As String)
 		' Every message goes to the on-screen list and also to the main log, with "TestForm2 - "
 		' in front.
-		List1.Items.Add((msg))
+		List1.Items.Add(Msg)
         FrmMain.Log("TestForm2 - " & Msg)
 	End Sub
 	
@@ -644,7 +638,7 @@ Public Class FrmTest2
 		Call ClearLog()
 		' This header is added only to the on-screen list and does not go to the main log like the
 		' other tests.
-		List1.Items.Add(("===== ADO Test 5 ====="))
+		List1.Items.Add("===== ADO Test 5 =====")
 		Call ADOTest5(strCon)
 	End Sub
 	Private Sub cmdTest6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdTest6.Click
@@ -681,7 +675,6 @@ Public Class FrmTest2
 	
 	Private Sub FrmTest2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Dim strDB As String
-		strDB = ""
 		strDB = Convert.ToString(GetPathDB())
 		' The Jet 4.0 provider is available only to 32-bit processes, so these tests fail when the
 		' program runs as 64-bit.

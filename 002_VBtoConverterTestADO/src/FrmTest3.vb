@@ -111,9 +111,9 @@ Partial Public Class FrmTest3
     ''' Closing is cancelled only if Form_Unload sets the flag to nonzero.
     ''' </summary>
     Private Sub FrmTest3_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim cancelo As Short = 0
-        Form_Unload(cancelo)
-        If cancelo Then
+        Dim Cancel As Short = 0
+        Form_Unload(Cancel)
+        If Cancel Then
             e.Cancel = True
         End If
     End Sub
