@@ -36,7 +36,6 @@ Public Class fVBData
         Text1.DataBindings.Add("Text", DataTableValues.Recordset.Binding, "Value1")
         LabelValue2.DataBindings.Add("Text", DataTableValues.Recordset.Binding, "Value2")
 
-        DBName = ""
         DBName = "C:\Program Files\VBto Converter\Samples\db97.mdb"
         ' Dir returns an empty string when the file is not found. Loading still continues after
         ' the warning.
@@ -145,9 +144,6 @@ Public Class fVBData
     ''' Convert.ToString turns a null field into an empty string.
     ''' </summary>
     Private Sub ShowRecordsetValues()
-        Dim IWork As Integer
-
-        IWork = DataTableValues.Recordset.ColumnCount
         Text11.Text = Convert.ToString(DataTableValues.Recordset.Fields("Value1").Value)
         Text13.Text = Convert.ToString(DataTableValues.Recordset.Fields("Value3").Value)
         Text13.Text = Convert.ToString(DataTableValues.Recordset.Fields("Value3").Value)
