@@ -86,7 +86,7 @@ internal static class VBtoConverter {
 
     internal static void Line(Control target, int x1, int y1, int x2, int y2, Color color) {
         Graphics graphics = target.CreateGraphics();
-        Pen pen = new Pen(color, (float)AlroVik.PictureProperties.LastPictureProps.DrawWidth);
+        Pen pen = new Pen(color, AlroVik.PictureProperties.LastPictureProps.DrawWidth);
         pen.DashStyle = (DashStyle)AlroVik.PictureProperties.LastPictureProps.DrawStyle;
         graphics.DrawLine(pen, x1, y1, x2, y2);
         pen.Dispose();
@@ -138,7 +138,7 @@ internal static class VBtoConverter {
             using (SolidBrush brush = new SolidBrush(color))
                 graphics.FillRectangle(brush, x1, y1, x2 - x1, y2 - y1);
         } else {
-            Pen pen = new Pen(color, (float)AlroVik.PictureProperties.LastPictureProps.DrawWidth);
+            Pen pen = new Pen(color, AlroVik.PictureProperties.LastPictureProps.DrawWidth);
             pen.DashStyle = (DashStyle)AlroVik.PictureProperties.LastPictureProps.DrawStyle;
             graphics.DrawRectangle(pen, x1, y1, x2 - x1, y2 - y1);
             pen.Dispose();
@@ -189,7 +189,7 @@ internal static class VBtoConverter {
         // any other value is cast to a HatchStyle for a hatched fill. The circle is never outlined
         // when filled.
         if (fillStyle == 1) {
-            Pen pen = new Pen(color, (float)AlroVik.PictureProperties.LastPictureProps.DrawWidth);
+            Pen pen = new Pen(color, AlroVik.PictureProperties.LastPictureProps.DrawWidth);
             pen.DashStyle = (DashStyle)AlroVik.PictureProperties.LastPictureProps.DrawStyle;
             // The bounding square is centred on the centre point: xc 50 and r 10 span 40 to 60,
             // width 20.
@@ -218,7 +218,7 @@ internal static class VBtoConverter {
         if (r > 0) {
             Graphics graphics = target.CreateGraphics();
             float startDegrees = (float)(startRadians / Math.PI * 180d);
-            Pen pen = new Pen(color, (float)AlroVik.PictureProperties.LastPictureProps.DrawWidth);
+            Pen pen = new Pen(color, AlroVik.PictureProperties.LastPictureProps.DrawWidth);
             pen.DashStyle = (DashStyle)AlroVik.PictureProperties.LastPictureProps.DrawStyle;
             // GDI+ measures angles clockwise while the radians here run counter-clockwise, so both
             // start and sweep are negated. The sweep is end minus start: start 0 and end π/2 give

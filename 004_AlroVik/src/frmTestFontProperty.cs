@@ -40,7 +40,7 @@ namespace AlroVik
 		{
 			// Clears the shared reference only when it points at this form. The next InstancePtr
 			// read then builds a fresh form rather than returning a disposed one.
-			if ((object) _InstancePtr == (object) this)
+			if (_InstancePtr == this)
 				_InstancePtr = null;
 			if (Disposing)
 			{

@@ -249,54 +249,54 @@ namespace AlroVik
             // showing; an index outside 0..3 leaves everything empty.
             this.TextSelect.Text = "";
             this.ComboSelect.Items.Clear();
-            this.LabelMess.Text = ((String)(""));
+            this.LabelMess.Text = "";
             switch (this.ComboTestNumber.SelectedIndex)
             {
                 case 0:
                     // A multiline TextBox breaks lines only on "\r\n", so the VB source lines are
                     // joined with it.
                     this.TextSelect.Text = "Select Case test" + "\r\n" + "    Case 0" + "\r\n" + "        OutMess \"0\"" + "\r\n" + "    Case 7, 77" + "\r\n" + "        OutMess \"7 or 77\"" + "\r\n" + "    Case 33" + "\r\n" + "        OutMess \"33\"" + "\r\n" + "    Case Else" + "\r\n" + "        OutMess \"Else\"" + "\r\n" + "End Select";
-                    this.ComboSelect.Items.Add((Object)("0"));
-                    this.ComboSelect.Items.Add((Object)("7"));
-                    this.ComboSelect.Items.Add((Object)("33"));
+                    this.ComboSelect.Items.Add("0");
+                    this.ComboSelect.Items.Add("7");
+                    this.ComboSelect.Items.Add("33");
                     // "51" matches no clause here and exercises Case Else, while in test 2 it
                     // falls inside 33 To 53.
-                    this.ComboSelect.Items.Add((Object)("51"));
-                    this.ComboSelect.Items.Add((Object)("77"));
+                    this.ComboSelect.Items.Add("51");
+                    this.ComboSelect.Items.Add("77");
                     break;
                 case 1:
                     this.TextSelect.Text = "Select Case test" + "\r\n" + "    Case \"0\"" + "\r\n" + "        OutMess \"0\"" + "\r\n" + "    Case \"qq\"" + "\r\n" + "        OutMess \"qq\"" + "\r\n" + "    Case Else" + "\r\n" + "        OutMess \"Else\"" + "\r\n" + "End Select";
-                    this.ComboSelect.Items.Add((Object)("0"));
+                    this.ComboSelect.Items.Add("0");
                     // "QQ" differs from "qq" only in case and shows that the match is
                     // case-sensitive.
-                    this.ComboSelect.Items.Add((Object)("QQ"));
-                    this.ComboSelect.Items.Add((Object)("qq"));
-                    this.ComboSelect.Items.Add((Object)("any text"));
+                    this.ComboSelect.Items.Add("QQ");
+                    this.ComboSelect.Items.Add("qq");
+                    this.ComboSelect.Items.Add("any text");
                     break;
                 case 2:
                     this.TextSelect.Text = "Select Case test" + "\r\n" + "    Case 0" + "\r\n" + "        OutMess \"0\"" + "\r\n" + "    Case 7, 77" + "\r\n" + "        OutMess \"7 or 77\"" + "\r\n" + "    Case 21, 23, 33 To 53" + "\r\n" + "        OutMess \"21, 23, 33 To 53\"" + "\r\n" + "    Case Else" + "\r\n" + "        OutMess \"Else\"" + "\r\n" + "End Select";
-                    this.ComboSelect.Items.Add((Object)("0"));
-                    this.ComboSelect.Items.Add((Object)("5"));
-                    this.ComboSelect.Items.Add((Object)("7"));
-                    this.ComboSelect.Items.Add((Object)("21"));
-                    this.ComboSelect.Items.Add((Object)("33"));
-                    this.ComboSelect.Items.Add((Object)("51"));
-                    this.ComboSelect.Items.Add((Object)("77"));
+                    this.ComboSelect.Items.Add("0");
+                    this.ComboSelect.Items.Add("5");
+                    this.ComboSelect.Items.Add("7");
+                    this.ComboSelect.Items.Add("21");
+                    this.ComboSelect.Items.Add("33");
+                    this.ComboSelect.Items.Add("51");
+                    this.ComboSelect.Items.Add("77");
                     break;
                 case 3:
                     this.TextSelect.Text = "Select Case test" + "\r\n" + "    Case Is < 0" + "\r\n" + "        OutMess \"Is < 0\"" + "\r\n" + "    Case Is = 0" + "\r\n" + "        OutMess \"Is = 0\"" + "\r\n" + "    Case 1" + "\r\n" + "        OutMess \"1\"" + "\r\n" + "    Case Is > 3000" + "\r\n" + "        OutMess \"Is > 3000\"" + "\r\n" + "    Case Is = 100, 200 To 205, 227, 300 To 305, Is > 400" + "\r\n" + "        OutMess \"Is = 100, 200 To 205, 227, 300 To 305, Is > 400\"" + "\r\n" + "    Case Else" + "\r\n" + "        OutMess \"Else\"" + "\r\n" + "End Select";
                     // Boundary samples: 3001 stops at Is > 3000 before the list is tried, 3000 is
                     // not > 3000 and matches the list through Is > 400, and 400 is not > 400 and
                     // reaches Else.
-                    this.ComboSelect.Items.Add((Object)("-1"));
-                    this.ComboSelect.Items.Add((Object)("0"));
-                    this.ComboSelect.Items.Add((Object)("3000"));
-                    this.ComboSelect.Items.Add((Object)("3001"));
-                    this.ComboSelect.Items.Add((Object)("100"));
-                    this.ComboSelect.Items.Add((Object)("203"));
-                    this.ComboSelect.Items.Add((Object)("300"));
-                    this.ComboSelect.Items.Add((Object)("400"));
-                    this.ComboSelect.Items.Add((Object)("401"));
+                    this.ComboSelect.Items.Add("-1");
+                    this.ComboSelect.Items.Add("0");
+                    this.ComboSelect.Items.Add("3000");
+                    this.ComboSelect.Items.Add("3001");
+                    this.ComboSelect.Items.Add("100");
+                    this.ComboSelect.Items.Add("203");
+                    this.ComboSelect.Items.Add("300");
+                    this.ComboSelect.Items.Add("400");
+                    this.ComboSelect.Items.Add("401");
                     break;
             }
         }
@@ -340,14 +340,14 @@ namespace AlroVik
             switch ( I )
             {
                 case 0: 
-                        OutMess((string)("0"));
+                        OutMess("0");
                     break;
                 case 7:
                 case 77: 
-                        OutMess((string)("7 or 77"));
+                        OutMess("7 or 77");
                     break;
                 case 33: 
-                        OutMess((string)("33")); 
+                        OutMess("33"); 
                     break;
             }
             // Every path of this switch calls OutMess, so it replaces whatever the switch above
@@ -371,22 +371,22 @@ namespace AlroVik
         }
         void Test1(string TestExpression)
         {
-            if (TestExpression == ((string)("0")))
+            if (TestExpression == "0")
             {
                 OutMess( "0");
             }
-            else if (TestExpression == ((string)("qq")))
+            else if (TestExpression == "qq")
             {
                 OutMess( "qq");
             }
 
             // This chain ends in else, so it always calls OutMess last and its result replaces the
             // one above; == compares ordinally and is case-sensitive.
-            if (TestExpression == ((string)("0")))
+            if (TestExpression == "0")
             {
                 OutMess( "0");
             }
-            else if (TestExpression == ((string)("qq")))
+            else if (TestExpression == "qq")
             {
                 OutMess( "qq");
             }
@@ -397,15 +397,15 @@ namespace AlroVik
         }
         private void Test2Int(int TestExpressionInt)
         {
-            if (TestExpressionInt == ((int)(0)))
+            if (TestExpressionInt == 0)
             {
                 OutMess("0");
             }
-            else if (TestExpressionInt == ((int)(7)) || TestExpressionInt == ((int)(77)))
+            else if (TestExpressionInt == 7 || TestExpressionInt == 77)
             {
                 OutMess("7 or 77");
             }
-            else if (TestExpressionInt >= ((int)(33)) && TestExpressionInt <= ((int)(53)))
+            else if (TestExpressionInt >= 33 && TestExpressionInt <= 53)
             {
                 OutMess("33 To 53");
             }
@@ -413,15 +413,15 @@ namespace AlroVik
             // equals it. In the chain below && binds tighter than ||, so 33 To 53 is one
             // alternative beside 21 and 23.
             int tmp_0 = TestExpressionInt + 1 - 1;
-            if (tmp_0 == ((int)(0)))
+            if (tmp_0 == 0)
             {
                 OutMess("0");
             }
-            else if (tmp_0 == ((int)(7)) || tmp_0 == ((int)(77)))
+            else if (tmp_0 == 7 || tmp_0 == 77)
             {
                 OutMess("7 or 77");
             }
-            else if (tmp_0 == ((int)(21)) || tmp_0 == ((int)(23)) || tmp_0 >= ((int)(33)) && tmp_0 <= ((int)(53)))
+            else if (tmp_0 == 21 || tmp_0 == 23 || tmp_0 >= 33 && tmp_0 <= 53)
             {
                 OutMess("21, 23, 33 To 53");
             }
@@ -456,57 +456,57 @@ namespace AlroVik
                 this.LabelMess.Text = "Please, input only numbers";
                 return;
             }
-            double TestExpression = Convert.ToDouble(double.Parse(TestExpressionStr));
+            double TestExpression = double.Parse(TestExpressionStr);
             // For finite input this is false: x = -1 - x*x/2 rearranges to x*x/2 + x + 1 = 0,
             // whose discriminant 1 - 2 = -1 gives no real root.
-            if (TestExpression == ((double)(-1d - TestExpression * TestExpression / 2d)))
+            if (TestExpression == (-1d - TestExpression * TestExpression / 2d))
             {
                 OutMess("Unresolved");
             }
-            else if (TestExpression < ((double)(0)))
+            else if (TestExpression < 0)
             {
                 OutMess("Is < 0");
             }
-            else if (TestExpression == ((double)(0)))
+            else if (TestExpression == 0)
             {
                 OutMess("Is = 0");
             }
-            else if (TestExpression == ((double)(1)))
+            else if (TestExpression == 1)
             {
                 OutMess("1");
             }
-            else if (TestExpression > ((double)(3000)))
+            else if (TestExpression > 3000)
             {
                 OutMess("Is > 3000");
             }
-            else if (TestExpression == ((double)(100)) || TestExpression >= ((double)(200)) && TestExpression <= ((double)(205)) || TestExpression == ((double)(227)) || TestExpression >= ((double)(300)) && TestExpression <= ((double)(305)) || TestExpression > ((double)(400)))
+            else if (TestExpression == 100 || TestExpression >= 200 && TestExpression <= 205 || TestExpression == 227 || TestExpression >= 300 && TestExpression <= 305 || TestExpression > 400)
             {
                 OutMess( "Is = 100, 200 To 205, 227, 300 To 305, Is > 400");
             }
             // Adding and removing 1.0 can round small values away: 1e-20 + 1.0 - 1.0 gives 0, so
             // this chain reports "Is = 0" where the first chain wrote nothing.
             double tmp_0 = TestExpression + (1.0) - 1.0;
-            if (tmp_0 == ((double)(-1d - TestExpression * TestExpression / 2d)))
+            if (tmp_0 == (-1d - TestExpression * TestExpression / 2d))
             {
                 OutMess( "Unresolved");
             }
-            else if (tmp_0 < ((double)(0)))
+            else if (tmp_0 < 0)
             {
                 OutMess( "Is < 0");
             }
-            else if (tmp_0 == ((double)(0)))
+            else if (tmp_0 == 0)
             {
                 OutMess( "Is = 0");
             }
-            else if (tmp_0 == ((double)(1)))
+            else if (tmp_0 == 1)
             {
                 OutMess( "1");
             }
-            else if (tmp_0 > ((double)(3000)))
+            else if (tmp_0 > 3000)
             {
                 OutMess( "Is > 3000");
             }
-            else if (tmp_0 == ((double)(100)) || tmp_0 >= ((double)(200)) && tmp_0 <= ((double)(205)) || tmp_0 == ((double)(227)) || tmp_0 >= ((double)(300)) && tmp_0 <= ((double)(305)) || tmp_0 > ((double)(400)))
+            else if (tmp_0 == 100 || tmp_0 >= 200 && tmp_0 <= 205 || tmp_0 == 227 || tmp_0 >= 300 && tmp_0 <= 305 || tmp_0 > 400)
             {
                 OutMess( "Is = 100, 200 To 205, 227, 300 To 305, Is > 400");
             }
@@ -517,27 +517,27 @@ namespace AlroVik
             // This chain runs last and every branch calls OutMess, so its result is the one the
             // label finally shows.
             double tmp_1 = TestExpression + (2.0) - 2.0;
-            if (tmp_1 == ((double)(-1d - TestExpression * TestExpression / 2d)))
+            if (tmp_1 == (-1d - TestExpression * TestExpression / 2d))
             {
                 OutMess( "Unresolved");
             }
-            else if (tmp_1 < ((double)(0)))
+            else if (tmp_1 < 0)
             {
                 OutMess( "Is < 0");
             }
-            else if (tmp_1 == ((double)(0)))
+            else if (tmp_1 == 0)
             {
                 OutMess( "Is = 0");
             }
-            else if (tmp_1 == ((double)(1)))
+            else if (tmp_1 == 1)
             {
                 OutMess( "1");
             }
-            else if (tmp_1 > ((double)(3000)))
+            else if (tmp_1 > 3000)
             {
                 OutMess( "Is > 3000");
             }
-            else if (tmp_1 == ((double)(100)) || tmp_1 >= ((double)(200)) && tmp_1 <= ((double)(205)) || tmp_1 == ((double)(227)) || tmp_1 >= ((double)(300)) && tmp_1 <= ((double)(305)) || tmp_1 > ((double)(400)))
+            else if (tmp_1 == 100 || tmp_1 >= 200 && tmp_1 <= 205 || tmp_1 == 227 || tmp_1 >= 300 && tmp_1 <= 305 || tmp_1 > 400)
             {
                 OutMess( "Is = 100, 200 To 205, 227, 300 To 305, Is > 400");
             }

@@ -24,9 +24,9 @@ namespace AlroVik
 
 			txtSimpleText.Text = StatusBar1.Text;
 			ii = StatusBar1.Panels.Count;
-			UpDownPanelCount.Maximum = (decimal)System.Convert.ToInt16(ii);
+			UpDownPanelCount.Maximum = System.Convert.ToInt16(ii);
 			UpDownPanelCount.Value = UpDownPanelCount.Maximum;
-			UpDownPanelIndex.Maximum = (decimal)System.Convert.ToInt16(ii);
+			UpDownPanelIndex.Maximum = System.Convert.ToInt16(ii);
 
 		}
 

@@ -186,7 +186,7 @@ namespace AlroVik
 		{
 			string strTemp = "";
 			strTemp = ComboBoxActionText.Text;
-			if (Convert.ToString(strTemp) == "Mid" || Convert.ToString(strTemp) == "InStr" || Convert.ToString(strTemp) == "InStrRev") {
+			if (strTemp == "Mid" || strTemp == "InStr" || strTemp == "InStrRev") {
 				strStart = TextParam1.Text;
 			};
 			ActionText();
@@ -198,10 +198,10 @@ namespace AlroVik
 			strTemp = ComboBoxActionText.Text;
 			// Param2 goes to Length (also used as the number for Hex and Oct) or to Find,
 			// depending on the action. The two stored values stay separate.
-			if (Convert.ToString(strTemp) == "Mid" || Convert.ToString(strTemp) == "Left" || Convert.ToString(strTemp) == "Right" || Convert.ToString(strTemp) == "Space" || Convert.ToString(strTemp) == "Hex" || Convert.ToString(strTemp) == "Oct" || Convert.ToString(strTemp) == "String") {
+			if (strTemp == "Mid" || strTemp == "Left" || strTemp == "Right" || strTemp == "Space" || strTemp == "Hex" || strTemp == "Oct" || strTemp == "String") {
 				strLength = TextParam2.Text;
 			};
-			if (Convert.ToString(strTemp) == "InStr" || Convert.ToString(strTemp) == "InStrRev") {
+			if (strTemp == "InStr" || strTemp == "InStrRev") {
 				strFind = TextParam2.Text;
 			};
 			ActionText();
@@ -218,10 +218,10 @@ namespace AlroVik
 			strTemp = ComboBoxActionText.Text;
 			// Space, Hex and Oct take no source text, so the source box and its label are hidden
 			// for them.
-			TextSource.Visible = (Convert.ToString(strTemp) != "Space" && Convert.ToString(strTemp) != "Hex" && Convert.ToString(strTemp) != "Oct");
+			TextSource.Visible = (strTemp != "Space" && strTemp != "Hex" && strTemp != "Oct");
 			LabelSource.Visible = TextSource.Visible;
 
-			if (Convert.ToString(strTemp) == "Mid") {
+			if (strTemp == "Mid") {
 				LabelParam1.Text = "Start:";
 				// Assigning Text can fire the parameter TextChanged handler, which stores the same
 				// value back before ActionText runs below.
@@ -233,7 +233,7 @@ namespace AlroVik
 				LabelParam2.Visible = true;
 				TextParam2.Visible = true;
 				TextParam1.Focus();
-			} else if (Convert.ToString(strTemp) == "Left" || Convert.ToString(strTemp) == "Right" || Convert.ToString(strTemp) == "Space" || Convert.ToString(strTemp) == "String") {
+			} else if (strTemp == "Left" || strTemp == "Right" || strTemp == "Space" || strTemp == "String") {
 				LabelParam1.Visible = false;
 				TextParam1.Visible = false;
 				LabelParam2.Text = "Length:";
@@ -241,7 +241,7 @@ namespace AlroVik
 				LabelParam2.Visible = true;
 				TextParam2.Visible = true;
 				TextParam2.Focus();
-			} else if (Convert.ToString(strTemp) == "InStr" || Convert.ToString(strTemp) == "InStrRev") {
+			} else if (strTemp == "InStr" || strTemp == "InStrRev") {
 				LabelParam1.Text = "Start:";
 				TextParam1.Text = strStart;
 				LabelParam2.Text = "Find string:";
@@ -251,7 +251,7 @@ namespace AlroVik
 				LabelParam2.Visible = true;
 				TextParam2.Visible = true;
 				TextParam2.Focus();
-			} else if (Convert.ToString(strTemp) == "Hex" || Convert.ToString(strTemp) == "Oct") {
+			} else if (strTemp == "Hex" || strTemp == "Oct") {
 				LabelParam2.Text = "Number:";
 				TextParam2.Text = strLength;
 				LabelParam1.Visible = false;
