@@ -25,24 +25,20 @@ namespace AlroVik
         /// </summary>
         public static bool GetComputerName_ModulePublicWrp(ref string lpBuffer, ref int nSize)
         {
-            bool GetComputerName_ModulePublicWrp;
-            IntPtr tempRefParam = VBtoConverter.GetByteFromString(lpBuffer);
-            bool result = GetComputerName_ModulePublic(tempRefParam, ref nSize);
-            VBtoConverter.GetStringFromByte(ref lpBuffer, tempRefParam);
-            GetComputerName_ModulePublicWrp = result;
-            return GetComputerName_ModulePublicWrp;
+            IntPtr ptrlpBuffer = VBtoConverter.GetByteFromString(lpBuffer);
+            bool result = GetComputerName_ModulePublic(ptrlpBuffer, ref nSize);
+            VBtoConverter.GetStringFromByte(ref lpBuffer, ptrlpBuffer);
+            return result;
         }
         //        'Test Function from Module Declared with the options "Private"
         [DllImport("kernel32", EntryPoint = "GetComputerNameA")]
         private static extern bool GetComputerName_ModulePrivate(IntPtr lpBuffer, ref int nSize);
         private static bool GetComputerName_ModulePrivateWrp(ref string lpBuffer, ref int nSize)
         {
-            bool GetComputerName_ModulePrivateWrp;
-            IntPtr tempRefParam = VBtoConverter.GetByteFromString(lpBuffer);
-            bool result = GetComputerName_ModulePrivate(tempRefParam, ref nSize);
-            VBtoConverter.GetStringFromByte(ref lpBuffer, tempRefParam);
-            GetComputerName_ModulePrivateWrp = result;
-            return GetComputerName_ModulePrivateWrp;
+            IntPtr ptrlpBuffer = VBtoConverter.GetByteFromString(lpBuffer);
+            bool result = GetComputerName_ModulePrivate(ptrlpBuffer, ref nSize);
+            VBtoConverter.GetStringFromByte(ref lpBuffer, ptrlpBuffer);
+            return result;
         }
         //        'Test Name GetSystemMetrics from Module Declared with the options "Public"
         [DllImport("User32", EntryPoint = "GetSystemMetrics")]

@@ -50,7 +50,6 @@ namespace AlroVik
 		private static extern unsafe bool GetUserName(IntPtr lpBuffer, int* nSize);
 
 		private const int SM_CXSCREEN = 0;
-		private const int SM_CXSCREEN0 = 0;
 		private const int SM_CXFULLSCREEN = 16;
 		private const int SM_CYFULLSCREEN = 17;
 		private const int SM_CMOUSEBUTTONS = 43;
@@ -142,8 +141,8 @@ namespace AlroVik
 			IntPtr ptrlpBuffer = BrideLorConverter.GetByteFromString(lpBuffer);
 			// nSize is pinned so the native call can write the resulting length back into the
 			// caller's ref int.
-			fixed (int* lpreNSize = &nSize)
-				returnvalue = GetComputerName(ptrlpBuffer, lpreNSize);
+			fixed (int* lpnSize = &nSize)
+				returnvalue = GetComputerName(ptrlpBuffer, lpnSize);
 			BrideLorConverter.GetStringFromByte(ref lpBuffer, ptrlpBuffer);
 			return returnvalue;
 		}
@@ -208,8 +207,8 @@ namespace AlroVik
 		{
 			bool returnvalue;
 			IntPtr ptrlpBuffer = BrideLorConverter.GetByteFromString(lpBuffer);
-			fixed (int* lpreNSize = &nSize)
-				returnvalue = GetUserName(ptrlpBuffer, lpreNSize);
+			fixed (int* lpnSize = &nSize)
+				returnvalue = GetUserName(ptrlpBuffer, lpnSize);
 			BrideLorConverter.GetStringFromByte(ref lpBuffer, ptrlpBuffer);
 			return returnvalue;
 		}
@@ -240,7 +239,7 @@ namespace AlroVik
 		{
 			// Clearing the shared reference makes InstancePtr build a new form rather than return
 			// this disposed one.
-			if ((object)_InstancePtr == (object)this)
+			if (_InstancePtr == this)
 			{
 				_InstancePtr = null;
 			}
@@ -563,8 +562,6 @@ namespace AlroVik
 			Rectangle((int)BrideLorConverter.GetHDC(InstancePtr), x1 + 120, y1, x1 + 140, y1 + 50);
 			Rectangle((int)BrideLorConverter.GetHDC(Picture1), 50, 10, 120, 35);
 			SetTextColor((int)BrideLorConverter.GetHDC(Picture1), 182);
-			int nWidth = Width;
-			int nHeight = Height;
 			Label1.ForeColor = Color.Cyan;
 			Label1.BackColor = Color.Blue;
 		}
@@ -651,10 +648,10 @@ namespace AlroVik
 
 			S1 = ModuleTestDeclare.TestDeclareFromModule();
 			S2 = Strings.Space(512);
-			int tempForEndVar17 = S2.Length;
-			ModuleTestDeclare.GetComputerName_ModulePublicWrp(ref S2, ref tempForEndVar17);
-			// The string is cut to the length the call wrote back into tempForEndVar17.
-			S2 = Strings.Left(S2, tempForEndVar17);
+			int length = S2.Length;
+			ModuleTestDeclare.GetComputerName_ModulePublicWrp(ref S2, ref length);
+			// The string is cut to the length that the call wrote back.
+			S2 = Strings.Left(S2, length);
 
 			ClassTestDeclare A = new ClassTestDeclare();
 			S3 = A.TestDeclareFromClass();
@@ -681,10 +678,10 @@ namespace AlroVik
 
 			// Index 0 returns the screen width and index 1 the height, both in pixels.
 			int ScreenX = GetSystemMetrics(SM_CXSCREEN);
-			int Screeny = GetSystemMetrics(SM_CYSCREEN);
+			int ScreenY = GetSystemMetrics(SM_CYSCREEN);
 
 			int MaxMouseButton = ModuleTestDeclare.GetSystemMetrics_ModulePublic(SM_CMOUSEBUTTONS);
-			LabelScreenArea.Text = "Screen Area = " + ScreenX.ToString() + " by " + Screeny.ToString() + " pixels";
+			LabelScreenArea.Text = "Screen Area = " + ScreenX.ToString() + " by " + ScreenY.ToString() + " pixels";
 			LabelNumberButtonsMouse.Text = "Number of buttons on mouse = " + MaxMouseButton.ToString();
 
 			GetLocalTimeSub();

@@ -346,12 +346,12 @@ namespace AlroVik
 
 		private void cbTimer1_Click(Object eventSender, EventArgs eventArgs)
 		{
-			System.Boolean buCheck = cbTimer1.Checked;
+			System.Boolean bCheck = cbTimer1.Checked;
 
 			// Both intervals are re-read, so ticking either box applies both text boxes.
 			ResetInterval();
-			Timer1.Enabled = (buCheck);
-			txtTimer1.Enabled = buCheck;
+			Timer1.Enabled = bCheck;
+			txtTimer1.Enabled = bCheck;
 			// The interval box can be edited only while its timer is off.
 			txtTimer1Interval.Enabled = !txtTimer1.Enabled;
 		}
@@ -365,11 +365,11 @@ namespace AlroVik
 
 		private void cbTimer2_Click(Object eventSender, EventArgs eventArgs)
 		{
-			System.Boolean buCheck = cbTimer2.Checked;
+			System.Boolean bCheck = cbTimer2.Checked;
 
 			ResetInterval();
-			Timer2.Enabled = (buCheck);
-			txtTimer2.Enabled = buCheck;
+			Timer2.Enabled = bCheck;
+			txtTimer2.Enabled = bCheck;
 			txtTimer2Interval.Enabled = !txtTimer2.Enabled;
 		}
 
