@@ -65,7 +65,7 @@ namespace AlroVik
 					Test2();  break;
 			}
 		}
-		// Cette méthode effectue la division et l'affiche
+		// Divides 12 by the denominator and shows the result
 		private void myAction()
 		{
 			LabelResult.Text = "";
@@ -79,7 +79,7 @@ namespace AlroVik
 			// Str puts a space before non-negative numbers, so 6 shows as "  =  6".
 			LabelResult.Text = "  = " + Conversion.Str(Numer);
 		}
-		// Gestionnaire d'exceptions
+		// Exception handler
 		private void myOnException(string NameException)
 		{
 			string Message = "";
@@ -112,7 +112,7 @@ namespace AlroVik
 		{
 			try
 			{ 
-				// On évite la division par zéro par myOnException
+				// A division by zero is caught and reported by myOnException
 				myAction();
 			}
 			catch (Exception ex)
